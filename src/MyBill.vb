@@ -1,0 +1,3 @@
+Public Class MyBill
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class MyDoList
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class OverDel
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class ReadyDel
+    Inherits Form
+End Class

@@ -1,0 +1,3 @@
+Public Class SendMail
+    Inherits Form
+End Class
