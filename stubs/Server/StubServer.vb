@@ -101,6 +101,15 @@ Public Module StubServer
     Public Function Route(ByVal Request As StubRequest) As Byte()
         Dim Page As String = Request.Path.Substring(Request.Path.LastIndexOf("/"c) + 1)
         Select Case Page
+            Case "userlogint.asp" : Return Accounts.Login(Request)
+            Case "update.html" : Return Accounts.UpdateInfo()
+            Case Uri.EscapeDataString("域名助理.exe.manifest").ToLower() : Return Accounts.Manifest()
+            Case "update.exe" : Return Accounts.UpdateExe()
+            Case "supportsoft.asp" : Return Accounts.Support(Request)
+            Case "bootom.asp" : Return Accounts.Status(Request)
+            Case "myinfo.asp" : Return Accounts.MyInfo(Request)
+            Case "clientreg.asp" : Return Accounts.Register(Request)
+            Case "softad.asp" : Return Accounts.Ad()
             Case Else
                 Return Nothing
         End Select
