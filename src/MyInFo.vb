@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 Public Class MyInFo
     Private myLeftBtnS As New ArrayList
     Dim MyLeftBtn As Label
-    Dim ThisUrl As String = "http://portal.example/cilent120501/myinfo.asp?userid=" & CUSER & "&password=" & MD5X(CPASS, 32)
+    Protected Friend ThisUrl As String = "http://portal.example/cilent120501/myinfo.asp?userid=" & CUSER & "&password=" & MD5X(CPASS, 32)
     Private Sub MyInFo_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.WebBrowser1.Navigate(ThisUrl)
     End Sub

@@ -101,6 +101,10 @@ Public Module StubServer
     Public Function Route(ByVal Request As StubRequest) As Byte()
         Dim Page As String = Request.Path.Substring(Request.Path.LastIndexOf("/"c) + 1)
         Select Case Page
+            Case "mybill.asp", "mydolist.asp", "sendmail.asp"
+                Return Portal.Answer(Request, Page)
+            Case "deldomain.asp"
+                Return DelList.Answer(Request)
             Case Else
                 Return Nothing
         End Select
