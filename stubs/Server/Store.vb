@@ -14,6 +14,7 @@ End Class
 ''' <summary>A registered name in the stand-in's whois registry.</summary>
 Public Class Registration
     Public Name As String
+    ''' <summary>A date the registry row leaves empty is Date.MinValue (the whois answer lacks it).</summary>
     Public Created As Date
     Public Updated As Date
     Public Expiry As Date
@@ -54,7 +55,7 @@ Public Module Store
                 Prices(R(0)) = {CLng(R(1)), CLng(R(2))}
             Next
             For Each R In Rows("registry.txt")
-                Dim Reg As New Registration With {.Name = R(0), .Created = CDate(R(1)), .Updated = CDate(R(2)), .Expiry = CDate(R(3)), .Status = R(4)}
+                Dim Reg As New Registration With {.Name = R(0), .Created = RowDate(R(1)), .Updated = RowDate(R(2)), .Expiry = RowDate(R(3)), .Status = R(4)}
                 If R.Length > 5 AndAlso R(5) <> "" Then Reg.DeleteAt = Now.AddSeconds(CDbl(R(5)))
                 Registry(Reg.Name) = Reg
             Next
@@ -63,6 +64,11 @@ Public Module Store
             Next
         End SyncLock
     End Sub
+
+    Private Function RowDate(ByVal Field As String) As Date
+        If Field = "" Then Return Date.MinValue
+        Return CDate(Field)
+    End Function
 
     ''' <summary>The account when the user id and password (plain or MD5) fit, else Nothing.</summary>
     Public Function CheckAccount(ByVal UserId As String, ByVal Password As String) As Account
