@@ -47,7 +47,8 @@ Public Class ScreenTests
         Assert.True(WaitFor(Done, 30))
         Dim Made As String = IO.Directory.GetFiles(Path).Except(Before).Single()
         Assert.Matches("^\d{18}\.txt$", IO.Path.GetFileName(Made))
-        Return IO.File.ReadAllText(Made)
+        SavedFile = IO.File.ReadAllText(Made)
+        IO.File.Delete(Made)
     End Function
 
     <Fact>

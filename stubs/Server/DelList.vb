@@ -17,7 +17,7 @@ Public Module DelList
                 Next
             Case "overdel"
                 For Each Reg In Regs
-                    If Reg.Expiry < Now Then Names.Add(Reg.Name)
+                    If Reg.Expiry > Date.MinValue AndAlso Reg.Expiry < Now Then Names.Add(Reg.Name)
                 Next
                 For Each R In Rows("expired.txt")
                     If Not Names.Contains(R(0)) Then Names.Add(R(0))
