@@ -110,6 +110,10 @@ Public Module StubServer
             Case "myinfo.asp" : Return Accounts.MyInfo(Request)
             Case "clientreg.asp" : Return Accounts.Register(Request)
             Case "softad.asp" : Return Accounts.Ad()
+            Case "mybill.asp", "mydolist.asp", "sendmail.asp"
+                Return Portal.Answer(Request, Page)
+            Case "deldomain.asp"
+                Return DelList.Answer(Request)
             Case Else
                 Return Nothing
         End Select
