@@ -302,7 +302,8 @@ Public Class RuleDo
         DataGridView2.Rows(t1).Cells(3).Value = int2
         If int2 = "未被注册" Then
             DataGridView2.Rows(t1).Cells(3).Style.ForeColor = Color.Blue
-            NoDoList.Items.Add(int3)
+            '两个线程可能取到同一个名，列表里只留一个
+            If Not NoDoList.Items.Contains(int3) Then NoDoList.Items.Add(int3)
 
         End If
         DataGridView2.Rows(t1).Cells(4).Value = int4

@@ -122,14 +122,15 @@ Public Class pInput
     ''' <summary>
     ''' Runs on GetStrTh. After line breaks become commas, each part from a dot to the next comma
     ''' that is shorter than 5 characters is cut out. For example, "abc.com" and "xyz.net" on two
-    ''' lines become "abc,xyz.net" after one pass.
+    ''' lines become "abc,xyz.net," after one pass.
     ''' </summary>
     Private Sub GetInputStr()
         ' Lets this thread set TextBox1 and Loading1 directly.
         CheckForIllegalCrossThreadCalls = False
         GetDoStr = Replace(GetDoStr, vbCr, ",")
         GetDoStr = Replace(GetDoStr, vbLf, ",")
-        GetDoStr = ThisReplaceStr(GetDoStr)
+        '末尾补一个逗号，最后一个域名的后缀才能去掉
+        GetDoStr = ThisReplaceStr(GetDoStr) & ","
         While InStr(GetDoStr, ".") <> 0
             Application.DoEvents()
             Dim Here_i As Integer = InStr(GetDoStr, ".")
