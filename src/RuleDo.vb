@@ -24,6 +24,8 @@ Public Class RuleDo
     ''' entries, e.g. "#0|163.com#1|baidu.com".
     ''' </summary>
     Dim RunDoList As String = ""
+    '构造线程和查询线程改 RunDoList 时共用的锁
+    Dim QueueLock As New Object
 
     Public Delegate Sub DelegateHandler(ByVal str As String)
 
@@ -110,9 +112,12 @@ Public Class RuleDo
                     NowDoid = NowDoid + 1
                     Dim [CSTR] As Integer = NowDoid - 1
                     Dim CHID As String = [CSTR] & "|" & PreStr
-                    RunDoList = RunDoList & "#" & CHID
                     ' Grid rows are touched only on the UI thread, hence Invoke.
                     Me.Invoke(New DelegateHandler(AddressOf GridViewCmd3), CHID)
+                    '先有行再入队，查询线程才不会写到还没有的行
+                    SyncLock QueueLock
+                        RunDoList = RunDoList & "#" & CHID
+                    End SyncLock
                 End If
                 Thread.Sleep(10)
             Loop
@@ -131,7 +136,6 @@ Public Class RuleDo
             On Error Resume Next
             DataGridView2.Columns(i).SortMode = DataGridViewColumnSortMode.NotSortable
         Next
-        BulidRun = False
         ' On the first run BuTh and MyTh hold Nothing, and On Error Resume Next skips the
         ' resulting errors.
         On Error Resume Next
@@ -197,7 +201,9 @@ Public Class RuleDo
 
                     ' Dropping the taken entry from the shared queue keeps later passes from
                     ' querying it again.
-                    RunDoList = Replace(RunDoList, DonameList, "")
+                    SyncLock QueueLock
+                        RunDoList = Replace(RunDoList, DonameList, "")
+                    End SyncLock
 
 
                     Dim doIp As Array = Split(DonameList, "|")
