@@ -90,7 +90,7 @@ Public Class DomainTests
 
         ' A domain list is imported (a paid user's button); its names lose their suffixes.
         Dim ListFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "doass-list4.txt")
-        IO.File.WriteAllText(ListFile, "guoqi.com" & vbCrLf & "free4x.net" & vbCrLf & "1631.cn" & vbCrLf)
+        IO.File.WriteAllText(ListFile, "ilove.com" & vbCrLf & "free4x.net" & vbCrLf & "1631.cn" & vbCrLf)
         Dim Chooser As New Timer With {.Interval = 100}
         AddHandler Chooser.Tick, Sub()
                                      For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -108,7 +108,7 @@ Public Class DomainTests
             Chooser.Start()
             Screen.Button2.PerformClick()
             Assert.True(WaitFor(Function() Screen.TextBox1.Visible, 20), "the imported list was not read")
-            Assert.Equal("guoqi,free4x,1631,", Screen.TextBox1.Text)
+            Assert.Equal("ilove,free4x,1631,", Screen.TextBox1.Text)
 
             Screen.Button1.PerformClick()
             Assert.True(WaitFor(Function() AllDone(Screen.DataGridView2, 3), 30), "imported names not checked")
@@ -121,6 +121,8 @@ Public Class DomainTests
             Dim Saved As String = Said(0).Substring("文件保存成功，路径为：".Length)
             Assert.StartsWith(SaveFolder, Saved.Replace("\", "/"))
             Assert.Equal(String.Join(vbCrLf, Free), IO.File.ReadAllText(Saved).Trim())
+            IO.File.Delete(Saved)
+            IO.File.Delete(ListFile)
         Finally
             Chooser.Stop()
             Module1.SoftBuy = False
