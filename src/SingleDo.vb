@@ -74,6 +74,9 @@ Public Class SingleDo
             MsgBox("请输入你要查询的域名")
             Exit Sub
         End If
+        '再查一次时清掉上一次的行和域名
+        DataGridView2.Rows.Clear()
+        DoList = ""
 
         If NowDoid < 1 Then
             DataGridView2.Rows.Add(WcountL - 1)

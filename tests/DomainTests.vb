@@ -41,6 +41,12 @@ Public Class DomainTests
         Assert.Equal({"163.com", "163.net", "163.org", "163.cn", "163.com.cn", "163.net.cn", "163.org.cn", "163.cc",
                       "163.tv", "163.info", "163.biz", "163.mobi", "163.me", "163.asia"}, Result.Keys)
         Assert.Equal(3, Result.Values.Where(Function(V) V.Contains("已被注册")).Count())
+
+        ' A second query replaces the first one's rows.
+        Screen.TextBox1.Text = "baidu.com"
+        Screen.Button1.PerformClick()
+        Assert.True(WaitFor(Function() AllDone(Screen.DataGridView2, 14) AndAlso CStr(Screen.DataGridView2.Rows(3).Cells(1).Value) = "baidu.cn", 40), "second query")
+        Assert.Equal("baidu.cn|查询结束|已被注册|2003年03月17日|获取失败|2032年03月17日", Cells(Screen.DataGridView2.Rows(3)))
         Screen.Close()
     End Sub
 
