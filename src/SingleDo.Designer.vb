@@ -51,6 +51,7 @@ Partial Class SingleDo
         Me.Column11 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column12 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column13 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.Column14 = New System.Windows.Forms.DataGridViewButtonColumn()
         Me.NotifyIcon1 = New System.Windows.Forms.NotifyIcon(Me.components)
         Me.BodyBox.SuspendLayout()
         Me.RunBox.Panel1.SuspendLayout()
@@ -167,7 +168,7 @@ Partial Class SingleDo
         Me.DataGridView2.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.DataGridView2.ColumnHeadersHeight = 28
         Me.DataGridView2.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.DisableResizing
-        Me.DataGridView2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7, Me.Column8, Me.Column9, Me.Column10, Me.Column11, Me.Column12, Me.Column13})
+        Me.DataGridView2.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column6, Me.Column7, Me.Column8, Me.Column9, Me.Column10, Me.Column11, Me.Column12, Me.Column13, Me.Column14})
         Me.DataGridView2.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridView2.GridColor = System.Drawing.Color.Gainsboro
         Me.DataGridView2.ImeMode = System.Windows.Forms.ImeMode.NoControl
@@ -283,6 +284,14 @@ Partial Class SingleDo
         Me.Column13.Name = "Column13"
         Me.Column13.Width = 78
         '
+        'Column14
+        '
+        Me.Column14.HeaderText = "加入抢注"
+        Me.Column14.Name = "Column14"
+        Me.Column14.Text = "加入抢注"
+        Me.Column14.UseColumnTextForButtonValue = True
+        Me.Column14.Width = 78
+        '
         'NotifyIcon1
         '
         Me.NotifyIcon1.Text = "valsanex-域名助理"
@@ -327,6 +336,7 @@ Partial Class SingleDo
     Friend WithEvents Column11 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column12 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column13 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column14 As System.Windows.Forms.DataGridViewButtonColumn
     Friend WithEvents NoRegDoBox1 As DoAss.NoRegDoBox
     Friend WithEvents NotifyIcon1 As System.Windows.Forms.NotifyIcon
 End Class

@@ -444,7 +444,7 @@ System.Diagnostics.Process.Start("http://www.icpchaxun.com/piliang.aspx?domains=
                 End If
             Case 15
                 If MsgBox("是否将该域名加入到抢注列表中", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim MghUrl As String = "http://domain-service.example/softcilent/userlogin.asp?action=addqd&userid=" & CUSER & "&password=" & CPASS & "&domain=" & TIMEOD()
+                    Dim MghUrl As String = "http://domain-service.example/softcilent/userlogin.asp?action=addqd&userid=" & CUSER & "&password=" & CPASS & "&domain=" & ThisDo
                     Dim GetMyO As New GetHtml
                     Dim MghTem As String
                     MghTem = GetMyO.GetHTML(MghUrl, "GB2312")

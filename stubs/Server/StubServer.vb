@@ -101,6 +101,8 @@ Public Module StubServer
     Public Function Route(ByVal Request As StubRequest) As Byte()
         Dim Page As String = Request.Path.Substring(Request.Path.LastIndexOf("/"c) + 1)
         Select Case Page
+            Case "", "s", "search", "piliang.aspx"
+                Return Seo.Page(Request)
             Case Else
                 Return Nothing
         End Select
