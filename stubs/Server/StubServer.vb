@@ -101,6 +101,8 @@ Public Module StubServer
     Public Function Route(ByVal Request As StubRequest) As Byte()
         Dim Page As String = Request.Path.Substring(Request.Path.LastIndexOf("/"c) + 1)
         Select Case Page
+            Case "userlogin.asp" : Return Service.UserLogin(Request)
+            Case "domain_reg.asp" : Return Service.DomainReg(Request)
             Case Else
                 Return Nothing
         End Select
