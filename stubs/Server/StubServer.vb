@@ -103,6 +103,8 @@ Public Module StubServer
         Select Case Page
             Case "", "s", "search", "piliang.aspx"
                 Return Seo.Page(Request)
+            Case "userlogin.asp" : Return Service.UserLogin(Request)
+            Case "domain_reg.asp" : Return Service.DomainReg(Request)
             Case Else
                 Return Nothing
         End Select
