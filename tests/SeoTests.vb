@@ -27,7 +27,6 @@ Public Class SeoTests
         Dim Said As List(Of String) = Messages(Sub() Click.Invoke(Grid, {New DataGridViewCellEventArgs(13, Row.Index)}), DialogResult.OK)
         Assert.Equal("是否将该域名加入到抢注列表中", Said(0))
         Assert.Contains("163.net", Stubs.Store.Accounts("seo5").RobList)
-        Single1.Close()
     End Sub
 
     <Fact>
