@@ -114,6 +114,10 @@ Public Module StubServer
                 Return Portal.Answer(Request, Page)
             Case "deldomain.asp"
                 Return DelList.Answer(Request)
+            Case "", "s", "search", "piliang.aspx"
+                Return Seo.Page(Request)
+            Case "userlogin.asp" : Return Service.UserLogin(Request)
+            Case "domain_reg.asp" : Return Service.DomainReg(Request)
             Case Else
                 Return Nothing
         End Select
