@@ -89,6 +89,8 @@ Public Class LoginTests
 
     <Fact>
     Public Sub MenuButtonsSwitchScreensAndStatusStripShowsTheAccount()
+        ' The strip's page is fixed when CmdList first loads: start from a new CmdList.
+        DoAss.My.MyProject.Forms.CmdList = Nothing
         LogIn(New Login, "demo", "demo123")
         Dim Main As CmdList = DoAss.My.MyProject.Forms.CmdList
         Assert.True(WaitFor(Function() Main.Visible))
