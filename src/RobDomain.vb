@@ -223,7 +223,7 @@ Public Class RobDomain
             NowDoid = Do1
             Dim Dorowid As Integer = Do1 - 1
             Application.DoEvents()
-            If NowDoid > UBound(ListArr, 1) Then
+            If Do1 > UBound(ListArr, 1) Then
                 Exit Sub
             End If
             Dim DoDomain As String = ListArr(Do1)
@@ -294,12 +294,13 @@ Public Class RobDomain
             Application.DoEvents()
             Dim GetDoList As Array = Split(RunDoList, "|")
             Dim GetTrow As Integer = UBound(GetDoList, 1)
-            RobNoNum = RobNoNum + 1     '准备执行下一项
+            Dim RobNo As Integer = RobNoNum + 1     '准备执行下一项
             Application.DoEvents()
-            If RobNoNum > GetTrow Then
-                RobNoNum = 1
+            If RobNo > GetTrow Then
+                RobNo = 1
             End If
-            Dim GetDomain As String = GetDoList(RobNoNum)
+            RobNoNum = RobNo
+            Dim GetDomain As String = GetDoList(RobNo)
             Dim DoResult As String = myDoCmd.GetStatus(GetDomain)
             If DoResult = "" Then
                 DoResult = "好机会，该域名已经被删除，已经发送注册请求，神给我力量吧。pending"
