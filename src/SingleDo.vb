@@ -158,17 +158,17 @@ Public Class SingleDo
         While SingleRun
             System.Threading.Thread.Sleep(1000)
             Dim DoID As Integer
-            NowDoid = NowDoid + 1
-            DoID = NowDoid - 1
+            DoID = NowDoid
+            NowDoid = DoID + 1
             Application.DoEvents()
-            If NowDoid > UBound(MyDoList) Then
+            If DoID + 1 > UBound(MyDoList) Then
                 Exit While
             End If
 
             '查询域名是否已经被注册
 
             Dim DAlll As String
-            Dim MyDo As String = MyDoList(NowDoid)
+            Dim MyDo As String = MyDoList(DoID + 1)
             DAlll = myDoCmd.DoMainIsReg(MyDo)
             Dim RegSta As String
             RegSta = "未被注册"
