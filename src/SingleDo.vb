@@ -74,6 +74,9 @@ Public Class SingleDo
             MsgBox("请输入你要查询的域名")
             Exit Sub
         End If
+        '再查一次时清掉上一次的行和域名
+        DataGridView2.Rows.Clear()
+        DoList = ""
 
         If NowDoid < 1 Then
             DataGridView2.Rows.Add(WcountL - 1)
@@ -158,8 +161,8 @@ Public Class SingleDo
         While SingleRun
             System.Threading.Thread.Sleep(1000)
             Dim DoID As Integer
-            DoID = NowDoid
-            NowDoid = DoID + 1
+            '每个线程各取一个号，不会两线程同号或越界
+            DoID = Threading.Interlocked.Increment(NowDoid) - 1
             Application.DoEvents()
             If DoID + 1 > UBound(MyDoList) Then
                 Exit While
@@ -444,7 +447,7 @@ System.Diagnostics.Process.Start("http://www.icpchaxun.com/piliang.aspx?domains=
                 End If
             Case 15
                 If MsgBox("是否将该域名加入到抢注列表中", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim MghUrl As String = "http://domain-service.example/softcilent/userlogin.asp?action=addqd&userid=" & CUSER & "&password=" & CPASS & "&domain=" & TIMEOD()
+                    Dim MghUrl As String = "http://domain-service.example/softcilent/userlogin.asp?action=addqd&userid=" & CUSER & "&password=" & CPASS & "&domain=" & ThisDo
                     Dim GetMyO As New GetHtml
                     Dim MghTem As String
                     MghTem = GetMyO.GetHTML(MghUrl, "GB2312")

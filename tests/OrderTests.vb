@@ -59,14 +59,14 @@ Public Class OrderTests
         Assert.False(Box.Visible)
         Assert.Equal(50000 - 13000, Acc.Balance)
         Assert.Contains("order67x.com", Acc.Domains)
-        Single1.Close()
+        Single1.Hide()
 
         Dim Again As SingleDo = Query("order67x")
         Dim R As DataGridViewRow = Row(Again, "order67x.com")
         Assert.Equal("已被注册", R.Cells(3).Value)
         Assert.Equal(Format(Today, "yyyy年MM月dd日"), R.Cells(4).Value)
         Assert.Equal(Format(Today.AddYears(2), "yyyy年MM月dd日"), R.Cells(6).Value)
-        Again.Close()
+        Again.Hide()
     End Sub
 
     <Fact>
@@ -78,7 +78,7 @@ Public Class OrderTests
         Assert.False(Single1.NoRegDoBox1.Visible)
         Assert.Equal({"该域名不再本软件可注册范围内，请返回"}, ClickState(Single1, "order67c.tv"))
         Assert.False(Single1.NoRegDoBox1.Visible)
-        Single1.Close()
+        Single1.Hide()
     End Sub
 
     ''' <summary>The box's answer for each failure the service reports; nothing is charged or registered.</summary>

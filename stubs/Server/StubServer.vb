@@ -101,6 +101,21 @@ Public Module StubServer
     Public Function Route(ByVal Request As StubRequest) As Byte()
         Dim Page As String = Request.Path.Substring(Request.Path.LastIndexOf("/"c) + 1)
         Select Case Page
+            Case "userlogint.asp" : Return Accounts.Login(Request)
+            Case "update.html" : Return Accounts.UpdateInfo()
+            Case Uri.EscapeDataString("域名助理.exe.manifest").ToLower() : Return Accounts.Manifest()
+            Case "update.exe" : Return Accounts.UpdateExe()
+            Case "supportsoft.asp" : Return Accounts.Support(Request)
+            Case "bootom.asp" : Return Accounts.Status(Request)
+            Case "myinfo.asp" : Return Accounts.MyInfo(Request)
+            Case "clientreg.asp" : Return Accounts.Register(Request)
+            Case "softad.asp" : Return Accounts.Ad()
+            Case "mybill.asp", "mydolist.asp", "sendmail.asp"
+                Return Portal.Answer(Request, Page)
+            Case "deldomain.asp"
+                Return DelList.Answer(Request)
+            Case "", "s", "search", "piliang.aspx"
+                Return Seo.Page(Request)
             Case "userlogin.asp" : Return Service.UserLogin(Request)
             Case "domain_reg.asp" : Return Service.DomainReg(Request)
             Case Else
