@@ -17,6 +17,19 @@ Public Class OrderTests
         Return Acc
     End Function
 
+    ''' <summary>Waits until the window's workers have ended, then closes it.</summary>
+    Friend Shared Sub Done(ByVal Screen As Form)
+        Dim Workers As New List(Of Threading.Thread)
+        For Each Name As String In {"ThBulid", "ThDo", "MyTh", "ThPv", "ThPr"}
+            Dim Field As FieldInfo = Screen.GetType().GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance)
+            Dim Value As Object = If(Field Is Nothing, Nothing, Field.GetValue(Screen))
+            If TypeOf Value Is Threading.Thread Then Workers.Add(Value)
+            If TypeOf Value Is Threading.Thread() Then Workers.AddRange(CType(Value, Threading.Thread()).Where(Function(T) T IsNot Nothing))
+        Next
+        Assert.True(WaitFor(Function() Workers.All(Function(T) Not T.IsAlive), 60))
+        Screen.Close()
+    End Sub
+
     ''' <summary>Queries Name in a new SingleDo and waits until every suffix is answered.</summary>
     Private Function Query(ByVal Name As String) As SingleDo
         Dim Single1 As New SingleDo
@@ -59,14 +72,14 @@ Public Class OrderTests
         Assert.False(Box.Visible)
         Assert.Equal(50000 - 13000, Acc.Balance)
         Assert.Contains("order67x.com", Acc.Domains)
-        Single1.Hide()
+        Done(Single1)
 
         Dim Again As SingleDo = Query("order67x")
         Dim R As DataGridViewRow = Row(Again, "order67x.com")
         Assert.Equal("已被注册", R.Cells(3).Value)
         Assert.Equal(Format(Today, "yyyy年MM月dd日"), R.Cells(4).Value)
         Assert.Equal(Format(Today.AddYears(2), "yyyy年MM月dd日"), R.Cells(6).Value)
-        Again.Hide()
+        Done(Again)
     End Sub
 
     <Fact>
@@ -78,7 +91,7 @@ Public Class OrderTests
         Assert.False(Single1.NoRegDoBox1.Visible)
         Assert.Equal({"该域名不再本软件可注册范围内，请返回"}, ClickState(Single1, "order67c.tv"))
         Assert.False(Single1.NoRegDoBox1.Visible)
-        Single1.Hide()
+        Done(Single1)
     End Sub
 
     ''' <summary>The box's answer for each failure the service reports; nothing is charged or registered.</summary>

@@ -34,7 +34,7 @@ Public Class RobTests
         Assert.Equal("163.com rob67free.com", Names(Rob))
         Assert.Equal({"已被注册", "未被注册"}, Rows(Rob).Select(Function(R) CStr(R.Cells(3).Value)).ToArray())
         Assert.Equal("1997年09月15日", Rows(Rob).First().Cells(4).Value)
-        Rob.Hide()
+        OrderTests.Done(Rob)
     End Sub
 
     <Fact>
@@ -49,7 +49,7 @@ Public Class RobTests
         Rob.TextBox1.Text = ""
         Assert.Equal({"域名输入为空，请核实"}, Messages(Sub() Rob.Button2.PerformClick()))
         Assert.Equal(2, Acc.RobList.Count)
-        Rob.Hide()
+        OrderTests.Done(Rob)
     End Sub
 
     <Fact>
@@ -65,7 +65,7 @@ Public Class RobTests
         ' the window is active again when the message box closes
         Activate(Rob)
         Assert.True(WaitFor(Function() Names(Rob) = "163.com"), Names(Rob))
-        Rob.Hide()
+        OrderTests.Done(Rob)
     End Sub
 
     <Fact>
@@ -86,7 +86,7 @@ Public Class RobTests
         Threading.Thread.Sleep(500)
         Application.DoEvents()
         Assert.Equal("", Rob.TextBox3.Text)
-        Rob.Hide()
+        OrderTests.Done(Rob)
     End Sub
 
     <Fact>
@@ -109,6 +109,6 @@ Public Class RobTests
         Assert.Equal({"rob67gone.com"}, Acc.Domains)
         Assert.Equal(20000 - 6500, Acc.Balance)
         Assert.Equal(Today.AddYears(1), Stubs.Store.Lookup("rob67gone.com").Expiry)
-        Rob.Hide()
+        OrderTests.Done(Rob)
     End Sub
 End Class
