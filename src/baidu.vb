@@ -562,10 +562,10 @@ Public Class baidu
     End Sub
     Private Sub DataGridView2_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView2.CellContentClick
         On Error Resume Next
-        Dim findValue As String = Me.DataGridView2.SelectedCells(4).Value.ToString
+        Dim findValue As String = Me.DataGridView2.SelectedCells(0).Value.ToString
         If findValue = "未被注册" Then
             Dim dgvrow As Double = Me.DataGridView2.SelectedCells(0).RowIndex
-            Dim mydomain As String = Me.DataGridView2.Rows(dgvrow).Cells(1).Value.ToString
+            Dim mydomain As String = Me.DataGridView2.Rows(dgvrow).Cells(4).Value.ToString
             nowprice = 0
             xuuprice = 0
             ' The suffix is everything after the first dot. Example: "abc.com.cn" gives "com.cn",

@@ -101,6 +101,10 @@ Public Module StubServer
     Public Function Route(ByVal Request As StubRequest) As Byte()
         Dim Page As String = Request.Path.Substring(Request.Path.LastIndexOf("/"c) + 1)
         Select Case Page
+            Case Baike.Named(Request, "/view/")
+                Return Baike.Entry(Request)
+            Case Baike.Named(Request, "/api/lemmacnt/")
+                Return Baike.ViewCount(Request)
             Case Else
                 Return Nothing
         End Select
