@@ -384,7 +384,8 @@ Public Class baidu
     Private Sub ViewPV()
 
 
-        While True
+        ' Under Mono On Error Resume Next swallows the abort of Button3, so the loop ends on it.
+        While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             Thi = Thi + 1
 
             Application.DoEvents()
@@ -446,7 +447,7 @@ Public Class baidu
     End Sub
     Private Sub TsoDomain()
         On Error Resume Next
-        While True
+        While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             Application.DoEvents()
             Dim PlusPrice As Integer
             ' Searching from position 3 finds the next item's "|", and keyJX is the first item
