@@ -122,7 +122,7 @@ Public Class baidu
         '启动查询入口子程
         Application.DoEvents()
 
-        While True
+        While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             CaiRunNums += 1
             ' Mode 1 counts up from the shared myui, mode 2 continues past the stored MaxBdid, and
             ' mode 3 picks a random id from 0 to MaxBdid. Any other value acts like mode 1.
@@ -384,7 +384,7 @@ Public Class baidu
     Private Sub ViewPV()
 
 
-        ' Under Mono On Error Resume Next swallows the abort of Button3, so the loop ends on it.
+        ' Under Mono On Error Resume Next swallows the abort of Button3, so these loops end on it.
         While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             Thi = Thi + 1
 

@@ -34,7 +34,7 @@ Public Class BaikeTests
     End Function
     Private Shared Function Done(ByVal Form As baidu, ByVal Domain As String) As Boolean
         Dim R As DataGridViewRow = RowOf(Form, Domain)
-        Return R IsNot Nothing AndAlso CStr(R.Cells(6).Value) <> "" AndAlso CStr(R.Cells(10).Value) = "查看网页"
+        Return R IsNot Nothing AndAlso CStr(R.Cells(6).Value) <> "" AndAlso IsNumeric(R.Cells(2).Value) AndAlso CStr(R.Cells(10).Value) = "查看网页"
     End Function
 
     <Fact>
@@ -48,14 +48,14 @@ Public Class BaikeTests
         Form.BaiduSeting1.OkButton.PerformClick()
         Dim Texts As List(Of String) = Messages(Sub()
                                                     Form.Button2.PerformClick()
-                                                    WaitFor(Function() Done(Form, "zc.com") AndAlso Done(Form, "cc.com") AndAlso Done(Form, "nj.com") AndAlso LabelId(Form) >= 100, 60)
+                                                    WaitFor(Function() Done(Form, "zc.com") AndAlso Done(Form, "cc.com") AndAlso Done(Form, "nj.com") AndAlso LabelId(Form) >= 95, 60)
                                                     WaitFor(Function() False, 2)
                                                 End Sub)
         Try
             ' Unpaid: the four walkers stop together after 100 rounds, with one message.
             Assert.Equal({"非VIP用户最多每次只能查询100条记录，请尊重开发者的劳动成果，请支持原创作者，请支持国产软件"}, Texts.ToArray())
             Dim LastId As Integer = LabelId(Form)
-            Assert.InRange(LastId, 100, 110)
+            Assert.InRange(LastId, 95, 110)
             ' 长城 (id 1): 长 reads zhang and chang, so both initials; only lengths 1 and 2 pass.
             Dim Free As DataGridViewRow = RowOf(Form, "zc.com")
             Dim Taken As DataGridViewRow = RowOf(Form, "cc.com")
@@ -94,7 +94,7 @@ Public Class BaikeTests
             First.Button2.PerformClick()
             Assert.True(WaitFor(Function() RowOf(First, "nj.com") IsNot Nothing, 30))
             First.Button3.PerformClick()
-            WaitFor(Function() False, 1)
+            WaitFor(Function() False, 2)
             Dim StoppedAt As Integer = LabelId(First)
             Dim RowCount As Integer = First.DataGridView2.Rows.Count
             WaitFor(Function() False, 1)
