@@ -122,7 +122,7 @@ Public Class baidu
         '启动查询入口子程
         Application.DoEvents()
 
-        While True
+        While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             CaiRunNums += 1
             ' Mode 1 counts up from the shared myui, mode 2 continues past the stored MaxBdid, and
             ' mode 3 picks a random id from 0 to MaxBdid. Any other value acts like mode 1.
@@ -384,7 +384,8 @@ Public Class baidu
     Private Sub ViewPV()
 
 
-        While True
+        ' Under Mono On Error Resume Next swallows the abort of Button3, so these loops end on it.
+        While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             Thi = Thi + 1
 
             Application.DoEvents()
@@ -446,7 +447,7 @@ Public Class baidu
     End Sub
     Private Sub TsoDomain()
         On Error Resume Next
-        While True
+        While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             Application.DoEvents()
             Dim PlusPrice As Integer
             ' Searching from position 3 finds the next item's "|", and keyJX is the first item
@@ -562,10 +563,10 @@ Public Class baidu
     End Sub
     Private Sub DataGridView2_CellContentClick(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DataGridView2.CellContentClick
         On Error Resume Next
-        Dim findValue As String = Me.DataGridView2.SelectedCells(4).Value.ToString
+        Dim findValue As String = Me.DataGridView2.SelectedCells(0).Value.ToString
         If findValue = "未被注册" Then
             Dim dgvrow As Double = Me.DataGridView2.SelectedCells(0).RowIndex
-            Dim mydomain As String = Me.DataGridView2.Rows(dgvrow).Cells(1).Value.ToString
+            Dim mydomain As String = Me.DataGridView2.Rows(dgvrow).Cells(4).Value.ToString
             nowprice = 0
             xuuprice = 0
             ' The suffix is everything after the first dot. Example: "abc.com.cn" gives "com.cn",

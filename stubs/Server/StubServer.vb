@@ -118,6 +118,10 @@ Public Module StubServer
                 Return Seo.Page(Request)
             Case "userlogin.asp" : Return Service.UserLogin(Request)
             Case "domain_reg.asp" : Return Service.DomainReg(Request)
+            Case Baike.Named(Request, "/view/")
+                Return Baike.Entry(Request)
+            Case Baike.Named(Request, "/api/lemmacnt/")
+                Return Baike.ViewCount(Request)
             Case Else
                 Return Nothing
         End Select
