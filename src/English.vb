@@ -312,11 +312,11 @@ Public Class English
                 Next k
                 CArr(ALLNum) = CArr(ALLNum) + 1
                 If NowStr <> "" Then
-                    ' NowDoid counts the names handed to the grid, and workers only claim rows
-                    ' below it. Rows are zero-based, hence NowDoid - 1.
-                    NowDoid = NowDoid + 1
-                    Dim test As Integer = NowDoid - 1
+                    ' NowDoid counts the names in the grid, and workers only claim rows below it.
+                    ' It is raised once the row is added, so no worker claims a missing row.
+                    Dim test As Integer = NowDoid
                     Dim str As String = CStr(test) & "|" & NowStr : Dim DH3 As New DelegateHandler(AddressOf GridViewCmd3) : Me.Invoke(DH3, str)
+                    NowDoid = NowDoid + 1
                 End If
                 System.Threading.Thread.Sleep(10)
             End While

@@ -196,7 +196,7 @@ Public Class pinyin
                             ' further down expands it.
                             nextstr = miao & "|" & nextstr
                         Case Else
-                            MsgBox("AAB模式只针对双拼音查询方式，其他方式默认采用AB模式")
+                            MsgBox("ABB模式只针对双拼音查询方式，其他方式默认采用AB模式")
                             nextstr = ReplacePstr(PinSelSel1)
                     End Select
                 Case "AABB"
@@ -365,14 +365,15 @@ Public Class pinyin
             If Nsl <> "" Then
                 ' Row ids are 0-based and given out in order, so GridViewCmd3 always appends at
                 ' the end.
-                NowDoid += 1
-                Dim myId As Integer = NowDoid - 1
+                Dim myId As Integer = NowDoid
                 Dim myInput As String
                 myInput = myId & "|" & Nsl
                 Dim muop As DelegateHandler
                 muop = New DelegateHandler(AddressOf GridViewCmd3)
                 ' Invoke runs GridViewCmd3 on the UI thread and waits for it to finish.
                 Me.Invoke(muop, myInput)
+                ' Counted once the row is in the grid, so no worker claims a row not yet added.
+                NowDoid += 1
             End If
             Thread.Sleep(10)
         End While
