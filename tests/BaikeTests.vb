@@ -7,19 +7,10 @@ Imports System.Reflection
 Public Class BaikeTests
     ''' <summary>access\ beside the start folder, which under the test runner is the runner's.</summary>
     Private Shared ReadOnly Access As String = IO.Path.Combine(Application.StartupPath, "access")
-    Private Shared Copied As Boolean = False
 
     Public Sub New()
         StartStub()
-        ' The tables go where the program reads them, as the build puts them beside DoAss.exe, and
-        ' the database is built anew from them.
-        If Copied Then Exit Sub
-        IO.Directory.CreateDirectory(Access)
-        For Each Table As String In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "access"), "*.txt")
-            IO.File.Copy(Table, IO.Path.Combine(Access, IO.Path.GetFileName(Table)), True)
-        Next
-        IO.File.Delete(IO.Path.Combine(Access, "myword.mdb"))
-        Copied = True
+        CopyTables()
     End Sub
 
     Private Shared Function Rows(ByVal Form As baidu) As List(Of DataGridViewRow)

@@ -108,14 +108,10 @@ Public Class LoginTests
 
     <Fact>
     Public Sub RaisedVersionDownloadsBothFilesAndStartsUpdate()
-        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "doass-update-" & Guid.NewGuid().ToString("N"))
-        IO.Directory.CreateDirectory(Folder)
-        For Each Library In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Where(Function(F) F.Contains("DoAss.exe") Or F.EndsWith(".dll"))
-            IO.File.Copy(Library, IO.Path.Combine(Folder, IO.Path.GetFileName(Library)))
-        Next
         Stubs.Store.Settings("version") = "12072702"
         Try
-            Dim Running As Process = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(Folder, "DoAss.exe") & """") With {.UseShellExecute = False})
+            Dim Running As Process = Nothing
+            Dim Folder As String = StartCopy(Running)
             If Not WaitFor(Function() Running.HasExited, 60) Then Running.Kill()
             Assert.Contains("12072702", IO.File.ReadAllText(IO.Path.Combine(Folder, "域名助理.exe.manifest"), Text.Encoding.GetEncoding("GB2312")))
             Assert.True(IO.File.Exists(IO.Path.Combine(Folder, "update.exe")))

@@ -9,22 +9,10 @@ Imports System.Threading
 Public Class PinyinTests
     Implements IDisposable
 
-    Private Shared DataCopied As Boolean = False
-
     Public Sub New()
         StartStub()
         SoftBuy = True
-        ' The program reads access\ beside its start folder, which under the test runner is the
-        ' runner's: the tables go there as the build puts them beside DoAss.exe, the database anew.
-        If Not DataCopied Then
-            Dim Access As String = IO.Path.Combine(Application.StartupPath, "access")
-            IO.Directory.CreateDirectory(Access)
-            IO.File.Delete(IO.Path.Combine(Access, "myword.mdb"))
-            For Each Table As String In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "access"), "*.txt")
-                IO.File.Copy(Table, IO.Path.Combine(Access, IO.Path.GetFileName(Table)), True)
-            Next
-            DataCopied = True
-        End If
+        CopyTables()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -16,6 +16,34 @@ Public Module Ui
         Started = True
     End Sub
 
+    Private TablesCopied As Boolean = False
+
+    ''' <summary>
+    ''' The program reads access\ beside its start folder, which under the test runner is the
+    ''' runner's: the tables go there as the build puts them beside DoAss.exe, the database anew.
+    ''' </summary>
+    Public Sub CopyTables()
+        If TablesCopied Then Exit Sub
+        Dim Access As String = IO.Path.Combine(Application.StartupPath, "access")
+        IO.Directory.CreateDirectory(Access)
+        IO.File.Delete(IO.Path.Combine(Access, "myword.mdb"))
+        For Each Table As String In IO.Directory.GetFiles(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "access"), "*.txt")
+            IO.File.Copy(Table, IO.Path.Combine(Access, IO.Path.GetFileName(Table)), True)
+        Next
+        TablesCopied = True
+    End Sub
+
+    ''' <summary>Starts a copy of the program under Mono from a new start folder, which it returns.</summary>
+    Public Function StartCopy(ByRef Running As Process) As String
+        Dim Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "doass-" & Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(Folder)
+        For Each Library In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory).Where(Function(F) F.Contains("DoAss.exe") Or F.EndsWith(".dll"))
+            IO.File.Copy(Library, IO.Path.Combine(Folder, IO.Path.GetFileName(Library)))
+        Next
+        Running = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(Folder, "DoAss.exe") & """") With {.UseShellExecute = False})
+        Return Folder
+    End Function
+
     ''' <summary>Pumps messages until Done is true or the seconds run out; returns Done.</summary>
     Public Function WaitFor(ByVal Done As Func(Of Boolean), Optional ByVal Seconds As Double = 20) As Boolean
         Dim Until As Date = Now.AddSeconds(Seconds)
