@@ -22,7 +22,7 @@ Public Class English
     ''' Starts at 1 because it accumulates a product of group sizes.
     ''' </summary>
     Dim AllDoNums As Double = 1
-    Dim BulidRun As Boolean = False
+    Dim BulidRun As Integer = 0
     Dim nowprice As Integer = 0
     Dim xuuprice As Integer = 0
     '委托
@@ -342,10 +342,9 @@ Public Class English
             System.Windows.Forms.Application.DoEvents()
             ' BulidRun marks a claim in progress. A worker that finds it set goes straight back to
             ' the loop test without sleeping.
-            If BulidRun = True Then
+            If Threading.Interlocked.Exchange(BulidRun, 1) = 1 Then '一次只有一个线程取号
                 GoTo RA
             End If
-            BulidRun = True
             DCount = DCount + 1
             RegPrintNu = DCount - 1
             ' The claimed row has not been generated yet, so the claim is handed back and retried.

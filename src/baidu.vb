@@ -374,11 +374,13 @@ Public Class baidu
         End With
         ' Rows from an entry id that is already queued are merged into its item. Example:
         ' "|12#,0,1" plus Delstr "12#,2,3" becomes "|12#,2,3,0,1".
-        If InStr(DoGridList, "|" & idMoney & "#") Then
-            DoGridList = Replace(DoGridList, "|" & idMoney & "#", "|" & Delstr)
-        Else
-            DoGridList = DoGridList & "|" & Delstr
-        End If
+        SyncLock ThPv '取和放同一时刻只有一个线程
+            If InStr(DoGridList, "|" & idMoney & "#") Then
+                DoGridList = Replace(DoGridList, "|" & idMoney & "#", "|" & Delstr)
+            Else
+                DoGridList = DoGridList & "|" & Delstr
+            End If
+        End SyncLock
     End Sub
 
     Private Sub ViewPV()
@@ -396,9 +398,12 @@ Public Class baidu
             ' Searching from position 3 finds the "|" that starts the next item, so an item is
             ' taken only once another item follows it. Example: "|12#,0,1|15#,2" gives keyJX
             ' "|12#,0,1|" and leaves "|15#,2".
-            Dim findid As Integer = InStr(3, DoGridList, "|")
-            Dim keyJX As String = Strings.Left(DoGridList, findid)
-            DoGridList = Replace(DoGridList, keyJX, "|")
+            Dim findid As Integer, keyJX As String
+            SyncLock ThPv
+                findid = InStr(3, DoGridList, "|")
+                keyJX = Strings.Left(DoGridList, findid)
+                DoGridList = Replace(DoGridList, keyJX, "|")
+            End SyncLock
             Dim DrNow As Array = Split(Replace(keyJX, "|", ""), "#")
 
             On Error Resume Next

@@ -20,7 +20,7 @@ Public Class pinyin
     Dim Whoislist As String = myDoCmd.WhoisTable
     Dim WhoisArr As Array = Split(Whoislist, "|")
     '下面是线程的初始化
-    Dim MyTh(10) As Thread, BuTh As Thread, NowDoid As Integer = 0, DCount As Integer = 0, InputStr As String, AllDoNums As Double = 1, BulidRun As Boolean = False
+    Dim MyTh(10) As Thread, BuTh As Thread, NowDoid As Integer = 0, DCount As Integer = 0, InputStr As String, AllDoNums As Double = 1, BulidRun As Integer = 0
     '下面是数据中心的获得方式
     Delegate Sub DelegateHandler(ByVal str As String)
     '下面是当前的价格情况
@@ -394,8 +394,7 @@ Public Class pinyin
                 Exit Sub
             End If
             Application.DoEvents()
-            If BulidRun = False Then
-                BulidRun = True
+            If Interlocked.Exchange(BulidRun, 1) = 0 Then '一次只有一个线程取号
                 DCount += 1
                 Dim mydelloc As Double = DCount - 1
                 ' DCount has passed the rows AllRun has built so far, so the claim is handed back
