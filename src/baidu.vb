@@ -369,7 +369,9 @@ Public Class baidu
 
 
                 Delstr = Delstr & "," & xiabiao
-                DoGridArr = DoGridArr & "|" & xiabiao & "," & LCase(vpgz) & ytzgz(dgi)
+                SyncLock ThPv
+                    DoGridArr = DoGridArr & "|" & xiabiao & "," & LCase(vpgz) & ytzgz(dgi)
+                End SyncLock
             Next
         End With
         ' Rows from an entry id that is already queued are merged into its item. Example:
@@ -457,9 +459,12 @@ Public Class baidu
             Dim PlusPrice As Integer
             ' Searching from position 3 finds the next item's "|", and keyJX is the first item
             ' without it. Example: "|0,abc.x|1,def.x" gives "|0,abc.x".
-            Dim findid As Integer = InStr(3, DoGridArr, "|")
-            Dim keyJX As String = Strings.Left(DoGridArr, findid - 1)
-            DoGridArr = Replace(DoGridArr, keyJX, "")
+            Dim findid As Integer, keyJX As String
+            SyncLock ThPv
+                findid = InStr(3, DoGridArr, "|")
+                keyJX = Strings.Left(DoGridArr, findid - 1)
+                DoGridArr = Replace(DoGridArr, keyJX, "")
+            End SyncLock
             Dim DrNow As Array = Split(keyJX, ",")
             Dim elIdxs As String
             Dim ThisDomain As String

@@ -23,6 +23,13 @@ Public Class BaikeTests
     Private Shared Function LabelId(ByVal Form As baidu) As Integer
         Return Val(Mid(Form.Label1.Text, InStr(Form.Label1.Text, "：") + 1))
     End Function
+    ''' <summary>
+    ''' Every row but the last has its whois result: a queued name is taken only once another
+    ''' follows it.
+    ''' </summary>
+    Private Shared Function AllChecked(ByVal Form As baidu) As Boolean
+        Return Rows(Form).Take(Form.DataGridView2.Rows.Count - 1).All(Function(R) {"已被注册", "未被注册"}.Contains(CStr(R.Cells(6).Value)))
+    End Function
     Private Shared Function Done(ByVal Form As baidu, ByVal Domain As String) As Boolean
         Dim R As DataGridViewRow = RowOf(Form, Domain)
         Return R IsNot Nothing AndAlso CStr(R.Cells(6).Value) <> "" AndAlso IsNumeric(R.Cells(2).Value) AndAlso CStr(R.Cells(10).Value) = "查看网页"
@@ -36,18 +43,21 @@ Public Class BaikeTests
         Form.Show()
         Form.Button1.PerformClick()
         Assert.True(Form.BaiduSeting1.Visible)
+        ' Pinyin lengths 2 to 10, .com and .cn: many names queue for whois at once.
+        Form.BaiduSeting1._ChaPara = "2,3,4|3|1|1|2,3,4,5,6,7,8,9,10|1,3"
         Form.BaiduSeting1.OkButton.PerformClick()
         Dim Texts As List(Of String) = Messages(Sub()
                                                     Form.Button2.PerformClick()
                                                     WaitFor(Function() Done(Form, "zc.com") AndAlso Done(Form, "cc.com") AndAlso Done(Form, "nj.com") AndAlso LabelId(Form) >= 95, 60)
-                                                    WaitFor(Function() False, 2)
+                                                    WaitFor(Function() AllChecked(Form), 30)
                                                 End Sub)
         Try
             ' Unpaid: the four walkers stop together after 100 rounds, with one message.
             Assert.Equal({"非VIP用户最多每次只能查询100条记录，请尊重开发者的劳动成果，请支持原创作者，请支持国产软件"}, Texts.ToArray())
             Dim LastId As Integer = LabelId(Form)
+            Assert.True(AllChecked(Form), "a queued name was never checked")
             Assert.InRange(LastId, 95, 110)
-            ' 长城 (id 1): 长 reads zhang and chang, so both initials; only lengths 1 and 2 pass.
+            ' 长城 (id 1): 长 reads zhang and chang, so both full spellings and both initials.
             Dim Free As DataGridViewRow = RowOf(Form, "zc.com")
             Dim Taken As DataGridViewRow = RowOf(Form, "cc.com")
             Assert.Equal({"长城", "简拼", "未被注册", "1"}, {Free.Cells(1).Value, Free.Cells(3).Value, Free.Cells(6).Value, CStr(Free.Cells(11).Value)})
@@ -56,8 +66,8 @@ Public Class BaikeTests
             Assert.True(CLng(Free.Cells(2).Value) > 2351820)
             ' "QQ" is single-byte: it stays as it is, once as full pinyin and once as initials.
             Assert.Equal(2, Rows(Form).Where(Function(R) CStr(R.Cells(4).Value) = "qq.com").Count())
-            ' Titles of other lengths or mixed titles give no row: 万里长城, 水, QQ音乐.
-            Assert.DoesNotContain(Rows(Form), Function(R) {"万里长城", "水", "QQ音乐"}.Contains(CStr(R.Cells(1).Value)))
+            ' A title of another length or a mixed title gives no row: 水, QQ音乐.
+            Assert.DoesNotContain(Rows(Form), Function(R) {"水", "QQ音乐"}.Contains(CStr(R.Cells(1).Value)))
             Assert.Equal(LastId, LabelId(Form))
 
             ' A click on the free result opens the order box with the .com price.
