@@ -187,7 +187,7 @@ Partial Class English
         Me.EnglishSelType.Name = "EnglishSelType"
         Me.EnglishSelType.Size = New System.Drawing.Size(248, 14)
         Me.EnglishSelType.TabIndex = 1
-        Me.EnglishSelType.Text = "|E1"
+        Me.EnglishSelType.Text = ""
         '
         'TopBg1
         '

@@ -582,7 +582,7 @@ RA:
                 StrInfo = StrInfo & vbCrLf & Me.NoDoList.Items(i).ToString
             End If
         Next
-        FileName = Application.StartupPath & "\拼音域名查询结果\" & TIMEFILE()
+        FileName = Application.StartupPath & "\英语域名查询结果\" & TIMEFILE()
         Call RemDolist(FileName, StrInfo)
         MsgBox("文件保存成功，路径为：" & FileName)
     End Sub

@@ -115,6 +115,11 @@ Public Class PinyinTests
             Assert.Equal("已被注册", CStr(F.DataGridView2.Rows(1).Cells(3).Value))
             Assert.Contains("iaceabbr.com", F.NoDoList.Items.Cast(Of String)())
             Assert.DoesNotContain("iaceabed.com", F.NoDoList.Items.Cast(Of String)())
+            ' The free names go to the English screen's own folder.
+            Dim Folder As String = IO.Path.Combine(Application.StartupPath, "英语域名查询结果")
+            IO.Directory.CreateDirectory(Folder)
+            Dim Said As List(Of String) = Messages(Sub() F.Button3.PerformClick(), DialogResult.OK)
+            Assert.StartsWith("文件保存成功，路径为：" & Folder, Said.Single().Replace("\", "/"))
         Finally
             CloseQuery(F)
         End Try
@@ -123,9 +128,9 @@ Public Class PinyinTests
     <Fact>
     Public Sub EmptySelectionAndUnpaidAccountGetTheirMessages()
         Dim P As pinyin = OpenPinyin("i", "AB")
+        ' English as it opens: no length is chosen.
         Dim E As New English
         E.Show()
-        E.Button1.PerformClick()
         Try
             Assert.Equal({"请选择拼音类型（可多选）"}, Messages(Sub() P.Button2.PerformClick()))
             Assert.Equal({"请选择拼音类型（可多选）"}, Messages(Sub() E.Button2.PerformClick()))
