@@ -121,8 +121,8 @@ Public Class pInput
     End Function
     ''' <summary>
     ''' Runs on GetStrTh. After line breaks become commas, each part from a dot to the next comma
-    ''' that is shorter than 5 characters is cut out. For example, "abc.com" and "xyz.net" on two
-    ''' lines become "abc,xyz.net," after one pass.
+    ''' is cut out. For example, "abc.com" and "xyz.com.cn" on two lines become "abc,xyz," after
+    ''' two passes.
     ''' </summary>
     Private Sub GetInputStr()
         ' Lets this thread set TextBox1 and Loading1 directly.
@@ -137,9 +137,7 @@ Public Class pInput
             Dim Here_v As Integer = InStr(Here_i, GetDoStr, ",")
             On Error Resume Next
             Dim DoInStr As String = Mid(GetDoStr, Here_i, Here_v - Here_i)
-            If Len(DoInStr) < 5 Then
-                GetDoStr = Replace(GetDoStr, DoInStr, "")
-            End If
+            GetDoStr = Replace(GetDoStr, DoInStr, "")
             System.Threading.Thread.Sleep(1000)
         End While
         GetstrRun = False

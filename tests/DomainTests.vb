@@ -94,9 +94,9 @@ Public Class DomainTests
                       "missu4.com|查询结束|未被注册|未知|未知|未知"}, Rows(Screen.DataGridView2).Select(Function(R) Cells(R)))
         Assert.Equal({"missu4.com"}, Screen.NoDoList.Items.Cast(Of Object)().Select(Function(I) CStr(I)))
 
-        ' A domain list is imported (a paid user's button); its names lose their suffixes.
+        ' A domain list is imported (a paid user's button); its names lose their suffixes, long ones too.
         Dim ListFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "doass-list4.txt")
-        IO.File.WriteAllText(ListFile, "ilove.com" & vbCrLf & "free4x.net" & vbCrLf & "1631.cn" & vbCrLf)
+        IO.File.WriteAllText(ListFile, "ilove.com" & vbCrLf & "free4x.info" & vbCrLf & "1631.com.cn" & vbCrLf)
         Dim Chooser As New Timer With {.Interval = 100}
         AddHandler Chooser.Tick, Sub()
                                      For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
