@@ -21,12 +21,12 @@ Public Module Seo
             Case "www.baidu.com"
                 Dim Words As String = Request.Query("wd")
                 Dim Row As String() = Figures(Words.Replace("domain:", ""))
-                If Row Is Nothing Then Return Text("<div class=""nors"">抱歉，没有找到与“" & Words & "”相关的网页。</div>")
+                If Row Is Nothing Then Return Text("<div class=""nors"">抱歉，没有找到与" & ChrW(&H201C) & Words & ChrW(&H201D) & "相关的网页。</div>")
                 Return Text("<div class=""nums"">百度为您找到相关结果约" & Format(CLng(Row(If(Words.StartsWith("domain:"), 4, 3))), "#,##0") & "个</div>")
             Case "www.google.com.hk"
                 Dim Words As String = Request.Query("q")
                 Dim Row As String() = Figures(Words.Replace("site:", ""))
-                If Row Is Nothing Then Return Text("<p>找不到和您查询的“" & Words & "”相符的内容或信息。</p>")
+                If Row Is Nothing Then Return Text("<p>找不到和您查询的" & ChrW(&H201C) & Words & ChrW(&H201D) & "相符的内容或信息。</p>")
                 Return Text("<div id=""resultStats"">找到约 " & Format(CLng(Row(5)), "#,##0") & " 条结果</div>")
             Case "www.icpchaxun.com"
                 Dim Name As String = Request.Query("domains")

@@ -32,7 +32,13 @@ Public Module StubServer
         Dim Loop1 As New Threading.Thread(Sub()
                                               Do
                                                   Dim Client As TcpClient = Listener.AcceptTcpClient()
-                                                  Threading.ThreadPool.QueueUserWorkItem(Sub() Serve(Client))
+                                                  Threading.ThreadPool.QueueUserWorkItem(Sub()
+                                                                                             ' A connection that ends early or breaks is dropped.
+                                                                                             Try
+                                                                                                 Serve(Client)
+                                                                                             Catch ex As Exception
+                                                                                             End Try
+                                                                                         End Sub)
                                               Loop
                                           End Sub)
         Loop1.IsBackground = True
