@@ -291,11 +291,9 @@ Public Class RobDomain
 
     Private Sub GetDoStgIng()
         While Len(RunDoList) >= 3
-            Application.DoEvents()
             Dim GetDoList As Array = Split(RunDoList, "|")
             Dim GetTrow As Integer = UBound(GetDoList, 1)
             Dim RobNo As Integer = RobNoNum + 1     '准备执行下一项
-            Application.DoEvents()
             If RobNo > GetTrow Then
                 RobNo = 1
             End If
