@@ -23,6 +23,11 @@ Public Class UpData
         myWebclient.DownloadFileAsync(New Uri(strURL), DiskPath)
     End Sub
     Private Sub myWebclient_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles myWebclient.DownloadFileCompleted
+        If e.Error IsNot Nothing Then
+            MsgBox("更新下载失败：" & e.Error.Message)
+            ShowHideForm(Me, Login)
+            Exit Sub
+        End If
         RunNums += 1
         If RunNums = 1 Then
             FileName = "update.exe"

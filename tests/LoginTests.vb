@@ -120,4 +120,20 @@ Public Class LoginTests
             Stubs.Store.Settings("version") = "12072701"
         End Try
     End Sub
+
+    <Fact>
+    Public Sub FailedDownloadStartsNoUpdate()
+        Stubs.Store.Settings("version") = "12072702"
+        Dim Running As Process = Nothing
+        Try
+            Dim Folder As String = StartCopy(Running)
+            ' A folder in the manifest's place: its download fails.
+            IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "域名助理.exe.manifest"))
+            Assert.False(WaitFor(Function() IO.File.Exists(IO.Path.Combine(Folder, "update.exe")), 30))
+            Assert.False(Running.HasExited)
+        Finally
+            Running.Kill()
+            Stubs.Store.Settings("version") = "12072701"
+        End Try
+    End Sub
 End Class
