@@ -146,7 +146,7 @@ Public Class Login
     Private Sub RemPass()
         On Error Resume Next
         Dim stati As Integer = MyCheckBox1.Checks
-        PassPath = System.Environment.GetFolderPath(Environment.SpecialFolder.System)
+        PassPath = System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
         PassPath = PassPath & "\CJZPASS.TXT"
         Dim PAssFileList As System.IO.StreamWriter
         If blnFileExist(PassPath) = False Then
@@ -163,7 +163,7 @@ Public Class Login
     Private Function GetPass()
         Dim Stati As Integer = MyCheckBox1.Checks
         Try
-            PassPath = System.Environment.GetFolderPath(Environment.SpecialFolder.System)
+            PassPath = System.Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
             PassPath = PassPath & "\CJZPASS.TXT"
             Dim PAssFileList As System.IO.StreamWriter
             If blnFileExist(PassPath) = False Then

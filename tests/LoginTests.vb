@@ -32,6 +32,9 @@ Public Class LoginTests
         Assert.Equal(0, (Prices.Length - 1) Mod 3)
         Assert.False(SoftBuy)
         Assert.Equal("demo", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "SeriesNumber.txt")).Trim())
+        ' 记住的密码在用户自己的文件夹里
+        Dim PassFile As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "CJZPASS.TXT")
+        Assert.Equal("demo123", IO.File.ReadAllText(PassFile).Trim())
         ' 下次启动：用户名和记住的密码已填好；取消勾选再登录则清除密码
         Dim Second As New Login
         Second.Show()
@@ -42,6 +45,7 @@ Public Class LoginTests
         Dim Third As New Login
         Third.Show()
         Assert.Equal("", Third.PASSWORD._ThisTxt)
+        Assert.Equal("", IO.File.ReadAllText(PassFile).Trim())
         Third.Hide()
         DoAss.My.MyProject.Forms.CmdList.Hide()
     End Sub
