@@ -101,10 +101,10 @@ Public Class myVscrollX
     Delegate Sub DelegateHandler(ByVal str As Integer)
     Private Sub MoveBar()
         On Error Resume Next
-        ' This runs on a worker thread and only leaves the loop when MouseUp or MouseLeave clears
-        ' MouseIsMove. Each pass hands the position to the UI thread through Invoke, because
-        ' controls may only be moved on the thread that owns them.
-        While MouseIsMove = True '鼠标没有释放
+        ' This runs on a worker thread and leaves the loop when MouseUp or MouseLeave clears
+        ' MouseIsMove or the control is disposed with its window. Each pass hands the position to
+        ' the UI thread through Invoke, because controls may only be moved on the thread that owns them.
+        While MouseIsMove = True And Not IsDisposed '鼠标没有释放
             Application.DoEvents()                 '窗体刷新一下
             Dim BarTop As Integer = OldEy - MouseOnShare       '控件的显示Y位置为鼠标现在的位置减去鼠标按下时和控件的Y偏移量
             Dim D As New DelegateHandler(AddressOf MoveBarCmd) '委托线程处理函数
