@@ -70,6 +70,7 @@ Public Class myVscrollX
         ' sits under the cursor. A press anywhere on this control starts a drag, not only a press
         ' on the bar.
         MouseOnShare = e.Y - PictureBox4.Top '记录当前鼠标的位置，
+        OldEy = e.Y
         MouseIsMove = True
 
         MoveTh = New Threading.Thread(AddressOf MoveBar)  '按下鼠标后，开始执行线程
