@@ -30,13 +30,13 @@ Public Class MyInputBox
     End Property
     Private Sub MyInputBox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         MyBoxName.Visible = False
+        If IsPassword Then
+            Me.MyBoxName.PasswordChar = "*"
+        End If
         Try
             Me.BackgroundImage = New Bitmap(BgPic)
             Me.Width = BgPic.Width
             Me.Height = BgPic.Height
-            If IsPassword Then
-                Me.MyBoxName.PasswordChar = "*"
-            End If
 
         Catch ex As Exception
 

@@ -126,6 +126,16 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub PasswordBoxWithoutBackgroundPictureStillHidesItsText()
+        Dim Holder As New Form
+        Dim Box As New MyInputBox With {._IsPassword = True}
+        Holder.Controls.Add(Box)
+        Holder.Show()
+        Assert.Equal("*"c, Box.MyBoxName.PasswordChar)
+        Holder.Close()
+    End Sub
+
+    <Fact>
     Public Sub FailedDownloadStartsNoUpdate()
         Stubs.Store.Settings("version") = "12072702"
         Dim Running As Process = Nothing
