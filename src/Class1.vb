@@ -71,7 +71,7 @@ Module Module1
             tp2 = Nothing
             tp1.Close()
             tp1 = Nothing
-            Return "Fail"
+            Return "OK"
         Catch ex As Exception
             Return "Fail"
         End Try
