@@ -14,15 +14,19 @@ Public Class myVscroll
             Dim myBtn As Bitmap = New Bitmap(My.Resources.FrameLeft)
 
             G.DrawImage(myBtn, 25, 0, myBtn.Width, Me.Height)
+            myBtn.Dispose()
 
             myBtn = New Bitmap(My.Resources.Shape_48_1)
             G.DrawImage(myBtn, 0, 5, myBtn.Width, myBtn.Height)
+            myBtn.Dispose()
 
             myBtn = New Bitmap(My.Resources.Shape_48_2)
             G.DrawImage(myBtn, 0, Me.Height - 19, myBtn.Width, myBtn.Height)
+            myBtn.Dispose()
 
             myBtn = New Bitmap(My.Resources.Shape1)
             G.DrawImage(myBtn, 0, ShapeT, myBtn.Width, myBtn.Height)
+            myBtn.Dispose()
 
         Catch ex As Exception
 
@@ -53,19 +57,24 @@ Public Class myVscroll
                     Dim myBtn As Bitmap = New Bitmap(My.Resources.FrameLeft)
 
                     G.DrawImage(myBtn, 25, 0, myBtn.Width, Me.Height)
+                    myBtn.Dispose()
 
                     myBtn = New Bitmap(My.Resources.Shape_48_1)
                     G.DrawImage(myBtn, 0, 5, myBtn.Width, myBtn.Height)
+                    myBtn.Dispose()
 
                     myBtn = New Bitmap(My.Resources.Shape_48_2)
                     G.DrawImage(myBtn, 0, Me.Height - 19, myBtn.Width, myBtn.Height)
+                    myBtn.Dispose()
 
                     myBtn = New Bitmap(My.Resources.Shape1)
                     G.DrawImage(myBtn, 0, ShapeT, myBtn.Width, myBtn.Height)
+                    myBtn.Dispose()
 
                 Catch ex As Exception
 
                 End Try
+                G.Dispose()
             End If
         End If
 
