@@ -54,6 +54,7 @@ Public Class myVscroll
                 End If
                 Dim G As Graphics = Me.CreateGraphics
                 Try
+                    G.Clear(Me.BackColor)
                     Dim myBtn As Bitmap = New Bitmap(My.Resources.FrameLeft)
 
                     G.DrawImage(myBtn, 25, 0, myBtn.Width, Me.Height)
