@@ -27,6 +27,7 @@ Public Class SysIco
     Private Sub NotifyIcon1_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon1.MouseClick
         MyForm.Show()
         NotifyIcon1.Visible = False
+        InSys = False
     End Sub
     Private Sub SysIco_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
     End Sub
