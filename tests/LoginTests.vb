@@ -32,6 +32,9 @@ Public Class LoginTests
         Assert.Equal(0, (Prices.Length - 1) Mod 3)
         Assert.False(SoftBuy)
         Assert.Equal("demo", IO.File.ReadAllText(IO.Path.Combine(Application.StartupPath, "SeriesNumber.txt")).Trim())
+        ' 记住的密码在用户自己的文件夹里
+        Dim PassFile As String = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "CJZPASS.TXT")
+        Assert.Equal("demo123", IO.File.ReadAllText(PassFile).Trim())
         ' 下次启动：用户名和记住的密码已填好；取消勾选再登录则清除密码
         Dim Second As New Login
         Second.Show()
@@ -42,6 +45,7 @@ Public Class LoginTests
         Dim Third As New Login
         Third.Show()
         Assert.Equal("", Third.PASSWORD._ThisTxt)
+        Assert.Equal("", IO.File.ReadAllText(PassFile).Trim())
         Third.Hide()
         DoAss.My.MyProject.Forms.CmdList.Hide()
     End Sub
@@ -117,6 +121,32 @@ Public Class LoginTests
             Assert.True(IO.File.Exists(IO.Path.Combine(Folder, "update.exe")))
             Assert.True(WaitFor(Function() IO.File.Exists(IO.Path.Combine(Folder, "update.log")), 20))
         Finally
+            Stubs.Store.Settings("version") = "12072701"
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PasswordBoxWithoutBackgroundPictureStillHidesItsText()
+        Dim Holder As New Form
+        Dim Box As New MyInputBox With {._IsPassword = True}
+        Holder.Controls.Add(Box)
+        Holder.Show()
+        Assert.Equal("*"c, Box.MyBoxName.PasswordChar)
+        Holder.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FailedDownloadStartsNoUpdate()
+        Stubs.Store.Settings("version") = "12072702"
+        Dim Running As Process = Nothing
+        Try
+            Dim Folder As String = StartCopy(Running)
+            ' A folder in the manifest's place: its download fails.
+            IO.Directory.CreateDirectory(IO.Path.Combine(Folder, "域名助理.exe.manifest"))
+            Assert.False(WaitFor(Function() IO.File.Exists(IO.Path.Combine(Folder, "update.exe")), 30))
+            Assert.False(Running.HasExited)
+        Finally
+            Running.Kill()
             Stubs.Store.Settings("version") = "12072701"
         End Try
     End Sub
