@@ -397,12 +397,12 @@ Public Class baidu
             Dim Tpv As String
             Dim Sid As String
             Dim PvAll As String
-            ' Searching from position 3 finds the "|" that starts the next item, so an item is
-            ' taken only once another item follows it. Example: "|12#,0,1|15#,2" gives keyJX
-            ' "|12#,0,1|" and leaves "|15#,2".
+            ' Searching from position 3 finds the "|" that starts the next item, and the last item
+            ' is taken whole. Example: "|12#,0,1|15#,2" gives keyJX "|12#,0,1|" and leaves "|15#,2".
             Dim findid As Integer, keyJX As String
             SyncLock ThPv
                 findid = InStr(3, DoGridList, "|")
+                If findid = 0 Then findid = Len(DoGridList)
                 keyJX = Strings.Left(DoGridList, findid)
                 DoGridList = Replace(DoGridList, keyJX, "|")
             End SyncLock
@@ -458,16 +458,17 @@ Public Class baidu
             Application.DoEvents()
             Dim PlusPrice As Integer
             ' Searching from position 3 finds the next item's "|", and keyJX is the first item
-            ' without it. Example: "|0,abc.x|1,def.x" gives "|0,abc.x".
+            ' without it, or the last item. Example: "|0,abc.x|1,def.x" gives "|0,abc.x".
             Dim findid As Integer, keyJX As String
             SyncLock ThPv
                 findid = InStr(3, DoGridArr, "|")
+                If findid = 0 Then findid = Len(DoGridArr) + 1
                 keyJX = Strings.Left(DoGridArr, findid - 1)
                 DoGridArr = Replace(DoGridArr, keyJX, "")
             End SyncLock
             Dim DrNow As Array = Split(keyJX, ",")
             Dim elIdxs As String
-            Dim ThisDomain As String
+            Dim ThisDomain As String = ""
             elIdxs = CDbl(Replace(DrNow(0), "|", ""))
             ThisDomain = Trim(DrNow(1))
             If ThisDomain = "" Then

@@ -23,12 +23,13 @@ Public Class BaikeTests
     Private Shared Function LabelId(ByVal Form As baidu) As Integer
         Return Val(Mid(Form.Label1.Text, InStr(Form.Label1.Text, "：") + 1))
     End Function
-    ''' <summary>
-    ''' Every row but the last has its whois result: a queued name is taken only once another
-    ''' follows it.
-    ''' </summary>
+    ''' <summary>Every row, the last too, has its whois result and its view count.</summary>
     Private Shared Function AllChecked(ByVal Form As baidu) As Boolean
-        Return Rows(Form).Take(Form.DataGridView2.Rows.Count - 1).All(Function(R) {"已被注册", "未被注册"}.Contains(CStr(R.Cells(6).Value)))
+        Return Rows(Form).All(Function(R) {"已被注册", "未被注册"}.Contains(CStr(R.Cells(6).Value)) AndAlso IsNumeric(R.Cells(2).Value))
+    End Function
+    ''' <summary>The form's workers in ThCai, ThPv or ThDo.</summary>
+    Private Shared Function Workers(ByVal Form As baidu, ByVal Name As String) As Threading.Thread()
+        Return GetType(baidu).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
     End Function
     Private Shared Function Done(ByVal Form As baidu, ByVal Domain As String) As Boolean
         Dim R As DataGridViewRow = RowOf(Form, Domain)
@@ -49,6 +50,8 @@ Public Class BaikeTests
         Dim Texts As List(Of String) = Messages(Sub()
                                                     Form.Button2.PerformClick()
                                                     WaitFor(Function() Done(Form, "zc.com") AndAlso Done(Form, "cc.com") AndAlso Done(Form, "nj.com") AndAlso LabelId(Form) >= 95, 60)
+                                                    ' The walkers end after their message.
+                                                    WaitFor(Function() Not Workers(Form, "ThCai").Any(Function(T) T.IsAlive), 30)
                                                     WaitFor(Function() AllChecked(Form), 30)
                                                 End Sub)
         Try
