@@ -103,6 +103,8 @@ Public Class baidu
         ChaPara4 = WZ(3)
         ChaPara5 = WZ(4)
         ChaPara6 = WZ(5)
+        ' The workers of an earlier start stop first: their slots are reused below.
+        Button3_Click_1(sender, e)
 
         For i As Integer = 0 To 3
             ThCai(i) = New Thread(AddressOf Ciji_sub)
@@ -653,6 +655,12 @@ Public Class baidu
         blnFileExist = System.IO.File.Exists(strFile)
     End Function
 
+    ''' <summary>
+    ''' The workers stop with the window.
+    ''' </summary>
+    Private Sub baidu_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        Button3_Click_1(sender, e)
+    End Sub
     ''' <summary>
     ''' On Error Resume Next also covers slots that are still Nothing before the first start.
     ''' </summary>

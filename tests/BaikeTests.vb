@@ -95,6 +95,8 @@ Public Class BaikeTests
             Dim First As New baidu
             First.Show()
             First.BaiduSeting1.IdModes(1).Checked = True
+            ' Start pressed twice: one Stop still stops every walker.
+            First.Button2.PerformClick()
             First.Button2.PerformClick()
             Assert.True(WaitFor(Function() RowOf(First, "nj.com") IsNot Nothing, 30))
             First.Button3.PerformClick()
@@ -113,9 +115,10 @@ Public Class BaikeTests
             Second.BaiduSeting1.IdModes(1).Checked = True
             Second.Button2.PerformClick()
             Assert.True(WaitFor(Function() RowOf(Second, "xa.com") IsNot Nothing, 30))
-            Second.Button3.PerformClick()
             Assert.DoesNotContain(Rows(Second), Function(R) {"长城", "南京"}.Contains(CStr(R.Cells(1).Value)))
+            ' Closed without Stop: every worker ends.
             Second.Close()
+            Assert.True(WaitFor(Function() {"ThCai", "ThPv", "ThDo"}.All(Function(N) Workers(Second, N).All(Function(T) T Is Nothing OrElse Not T.IsAlive)), 20), "a worker outlived its window")
         Finally
             Module1.SoftBuy = False
         End Try
