@@ -127,21 +127,25 @@ Public Class baidu
         While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             CaiRunNums += 1
             ' Mode 1 counts up from the shared myui, mode 2 continues past the stored MaxBdid, and
-            ' mode 3 picks a random id from 0 to MaxBdid. Any other value acts like mode 1.
-            Select Case CInt(ChaPara3)
-                Case 1
-                    myui = myui + 1
-                Case 2
-                    MaxBdid = MaxBdid + 1
-                    myui = MaxBdid
-                Case 3
-                    myui = Rnd() * MaxBdid
-                Case Else
-                    myui = myui + 1
-            End Select
+            ' mode 3 picks a random id from 0 to MaxBdid. Any other value acts like mode 1. One
+            ' walker at a time takes its id.
+            Dim Tid As Integer
+            SyncLock ThCai
+                Select Case CInt(ChaPara3)
+                    Case 1
+                        myui = myui + 1
+                    Case 2
+                        MaxBdid = MaxBdid + 1
+                        myui = MaxBdid
+                    Case 3
+                        myui = Rnd() * MaxBdid
+                    Case Else
+                        myui = myui + 1
+                End Select
+                Tid = myui
+            End SyncLock
 
-            Dim Tid As Integer = myui
-            Dim cjUrl As String = "http://baike.baidu.com/view/" & myui & ".htm"
+            Dim cjUrl As String = "http://baike.baidu.com/view/" & Tid & ".htm"
             getWebTxt(cjUrl, Tid)
             Threading.Thread.Sleep(100)
             ' CaiRunNums is shared by all four threads, so the limit counts their loops together.
@@ -266,7 +270,9 @@ Public Class baidu
             ' back 1000, until the 2001st miss resets the count.
             noui = noui + 1
             If noui > 1000 Then
-                myui = myui - 1000
+                SyncLock ThCai
+                    myui = myui - 1000
+                End SyncLock
             End If
             If noui > 2000 Then
                 noui = 0
