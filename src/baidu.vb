@@ -103,6 +103,8 @@ Public Class baidu
         ChaPara4 = WZ(3)
         ChaPara5 = WZ(4)
         ChaPara6 = WZ(5)
+        ' The workers of an earlier start stop first: their slots are reused below.
+        Button3_Click_1(sender, e)
 
         For i As Integer = 0 To 3
             ThCai(i) = New Thread(AddressOf Ciji_sub)
@@ -125,21 +127,25 @@ Public Class baidu
         While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             CaiRunNums += 1
             ' Mode 1 counts up from the shared myui, mode 2 continues past the stored MaxBdid, and
-            ' mode 3 picks a random id from 0 to MaxBdid. Any other value acts like mode 1.
-            Select Case CInt(ChaPara3)
-                Case 1
-                    myui = myui + 1
-                Case 2
-                    MaxBdid = MaxBdid + 1
-                    myui = MaxBdid
-                Case 3
-                    myui = Rnd() * MaxBdid
-                Case Else
-                    myui = myui + 1
-            End Select
+            ' mode 3 picks a random id from 0 to MaxBdid. Any other value acts like mode 1. One
+            ' walker at a time takes its id.
+            Dim Tid As Integer
+            SyncLock ThCai
+                Select Case CInt(ChaPara3)
+                    Case 1
+                        myui = myui + 1
+                    Case 2
+                        MaxBdid = MaxBdid + 1
+                        myui = MaxBdid
+                    Case 3
+                        myui = Rnd() * MaxBdid
+                    Case Else
+                        myui = myui + 1
+                End Select
+                Tid = myui
+            End SyncLock
 
-            Dim Tid As Integer = myui
-            Dim cjUrl As String = "http://baike.baidu.com/view/" & myui & ".htm"
+            Dim cjUrl As String = "http://baike.baidu.com/view/" & Tid & ".htm"
             getWebTxt(cjUrl, Tid)
             Threading.Thread.Sleep(100)
             ' CaiRunNums is shared by all four threads, so the limit counts their loops together.
@@ -264,7 +270,9 @@ Public Class baidu
             ' back 1000, until the 2001st miss resets the count.
             noui = noui + 1
             If noui > 1000 Then
-                myui = myui - 1000
+                SyncLock ThCai
+                    myui = myui - 1000
+                End SyncLock
             End If
             If noui > 2000 Then
                 noui = 0
@@ -397,12 +405,12 @@ Public Class baidu
             Dim Tpv As String
             Dim Sid As String
             Dim PvAll As String
-            ' Searching from position 3 finds the "|" that starts the next item, so an item is
-            ' taken only once another item follows it. Example: "|12#,0,1|15#,2" gives keyJX
-            ' "|12#,0,1|" and leaves "|15#,2".
+            ' Searching from position 3 finds the "|" that starts the next item, and the last item
+            ' is taken whole. Example: "|12#,0,1|15#,2" gives keyJX "|12#,0,1|" and leaves "|15#,2".
             Dim findid As Integer, keyJX As String
             SyncLock ThPv
                 findid = InStr(3, DoGridList, "|")
+                If findid = 0 Then findid = Len(DoGridList)
                 keyJX = Strings.Left(DoGridList, findid)
                 DoGridList = Replace(DoGridList, keyJX, "|")
             End SyncLock
@@ -458,16 +466,17 @@ Public Class baidu
             Application.DoEvents()
             Dim PlusPrice As Integer
             ' Searching from position 3 finds the next item's "|", and keyJX is the first item
-            ' without it. Example: "|0,abc.x|1,def.x" gives "|0,abc.x".
+            ' without it, or the last item. Example: "|0,abc.x|1,def.x" gives "|0,abc.x".
             Dim findid As Integer, keyJX As String
             SyncLock ThPv
                 findid = InStr(3, DoGridArr, "|")
+                If findid = 0 Then findid = Len(DoGridArr) + 1
                 keyJX = Strings.Left(DoGridArr, findid - 1)
                 DoGridArr = Replace(DoGridArr, keyJX, "")
             End SyncLock
             Dim DrNow As Array = Split(keyJX, ",")
             Dim elIdxs As String
-            Dim ThisDomain As String
+            Dim ThisDomain As String = ""
             elIdxs = CDbl(Replace(DrNow(0), "|", ""))
             ThisDomain = Trim(DrNow(1))
             If ThisDomain = "" Then
@@ -652,6 +661,12 @@ Public Class baidu
         blnFileExist = System.IO.File.Exists(strFile)
     End Function
 
+    ''' <summary>
+    ''' The workers stop with the window.
+    ''' </summary>
+    Private Sub baidu_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        Button3_Click_1(sender, e)
+    End Sub
     ''' <summary>
     ''' On Error Resume Next also covers slots that are still Nothing before the first start.
     ''' </summary>
