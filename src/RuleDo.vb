@@ -162,6 +162,10 @@ Public Class RuleDo
         NowDoid = 0
         DCount = 0
         AllDoNums = 1
+        '上一次没查完的项不带到这一次
+        SyncLock QueueLock
+            RunDoList = ""
+        End SyncLock
         BuTh = New Threading.Thread(AddressOf AllRun)
         BuTh.Start()
         Dim StartTime As Date = Now()
@@ -202,6 +206,8 @@ Public Class RuleDo
                     ' Dropping the taken entry from the shared queue keeps later passes from
                     ' querying it again.
                     SyncLock QueueLock
+                        '别的线程已取走这一项时，不再查它
+                        If InStr(RunDoList, DonameList) <> 1 Then Continue Do
                         RunDoList = Replace(RunDoList, DonameList, "")
                     End SyncLock
 
@@ -226,9 +232,12 @@ Public Class RuleDo
                         ' DoMainIsReg returns "no" for a free name. Otherwise the fields are read
                         ' in order as update date, registration date and expiry date. UPERR, CRERR
                         ' or EXERR stands in place of a date that could not be read. If fewer than
-                        ' three fields come back, all three dates stay 未知.
+                        ' three fields come back, all three dates stay 未知. An empty answer is a failed
+                        ' lookup.
                         If DONLS = "no" Then
                             rtn = "未被注册"
+                        ElseIf DONLS = "" Then
+                            rtn = "获取失败"
                         Else
                             rtn = "已被注册"
                             Dim pPubQRtn As Array = Split(DONLS, "|")
@@ -282,8 +291,9 @@ Public Class RuleDo
 
         Loop
         ' Setting this lets header clicks turn on sorting. Rows are addressed by index while a run
-        ' is active, so sorting earlier would send results to the wrong rows.
-        GridRunNum = 1 '说明完全结束查询
+        ' is active, so sorting earlier would send results to the wrong rows. DCount counts the
+        ' workers that have ended; only the last one sets it.
+        If Threading.Interlocked.Increment(DCount) = UBound(MyTh) + 1 Then GridRunNum = 1 '说明完全结束查询
     End Sub
     ''' <summary>
     ''' Para is the row index, which equals the generated id.
@@ -308,8 +318,7 @@ Public Class RuleDo
         DataGridView2.Rows(t1).Cells(3).Value = int2
         If int2 = "未被注册" Then
             DataGridView2.Rows(t1).Cells(3).Style.ForeColor = Color.Blue
-            '两个线程可能取到同一个名，列表里只留一个
-            If Not NoDoList.Items.Contains(int3) Then NoDoList.Items.Add(int3)
+            NoDoList.Items.Add(int3)
 
         End If
         DataGridView2.Rows(t1).Cells(4).Value = int4

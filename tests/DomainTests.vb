@@ -84,6 +84,27 @@ Public Class DomainTests
     End Sub
 
     <Fact>
+    Public Sub RuleQueryStartedAgainChecksOnlyTheNewRule()
+        Dim Screen As New RuleDo
+        Screen.Show()
+        ' The second run starts while the first is still building its free names.
+        Screen.TextBox1.Text = "[abc,def][数字]"
+        Dim Again As New Timer With {.Interval = 300}
+        AddHandler Again.Tick, Sub()
+                                   Again.Stop()
+                                   Screen.TextBox1.Text = "[163][1,2]"
+                                   Screen.Button1.PerformClick()
+                               End Sub
+        Again.Start()
+        Screen.Button1.PerformClick()
+        Assert.True(WaitFor(Function() AllDone(Screen.DataGridView2, 2) AndAlso Screen.NoDoList.Items.Contains("1632.com"), 30), "second run")
+        WaitFor(Function() False, 2)
+        Assert.Equal({"1631.com 已被注册", "1632.com 未被注册"}, Rows(Screen.DataGridView2).Select(Function(R) R.Cells(1).Value & " " & R.Cells(3).Value))
+        Assert.Equal({"1632.com"}, Screen.NoDoList.Items.Cast(Of Object)().Select(Function(I) CStr(I)))
+        Screen.Close()
+    End Sub
+
+    <Fact>
     Public Sub InputQueryChecksTypedAndImportedNamesAndSavesTheFreeOnes()
         Dim Screen As New pInput
         Screen.Show()
