@@ -56,7 +56,7 @@ Public Class SingleDo
     End Sub
 
     Private Sub TopBg1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TopBg1.MouseDown
-        MsgBox(e.X)
+        Debug.Print(e.X)
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -74,7 +74,14 @@ Public Class SingleDo
             MsgBox("请输入你要查询的域名")
             Exit Sub
         End If
-        '再查一次时清掉上一次的行和域名
+        '再查一次时先停下上一次的线程，再清掉上一次的行和域名
+        On Error Resume Next
+        ThBulid.Abort()
+        For LI As Integer = 0 To 10
+            MyTh(LI).Abort()
+            ThPv(LI).Abort()
+            ThPr(LI).Abort()
+        Next
         DataGridView2.Rows.Clear()
         DoList = ""
 
@@ -182,6 +189,9 @@ Public Class SingleDo
 
             If DAlll = "no" Then
                 RegSta = "未被注册"
+            ElseIf DAlll = "" Then
+                '查询失败，不算已注册
+                RegSta = "获取失败"
             Else
                 RegSta = "已被注册"
                 Dim DTmall As Array

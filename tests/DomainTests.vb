@@ -42,7 +42,11 @@ Public Class DomainTests
                       "163.tv", "163.info", "163.biz", "163.mobi", "163.me", "163.asia"}, Result.Keys)
         Assert.Equal(3, Result.Values.Where(Function(V) V.Contains("已被注册")).Count())
 
-        ' A second query replaces the first one's rows.
+        ' A second query replaces the first one's rows, also when it starts while another runs.
+        Screen.TextBox1.Text = "qq"
+        Screen.Button1.PerformClick()
+        Assert.True(WaitFor(Function() CStr(Screen.DataGridView2.Rows(13).Cells(1).Value) = "qq.asia"), "third query")
+        WaitFor(Function() False, 0.3)
         Screen.TextBox1.Text = "baidu.com"
         Screen.Button1.PerformClick()
         Assert.True(WaitFor(Function() AllDone(Screen.DataGridView2, 14) AndAlso CStr(Screen.DataGridView2.Rows(3).Cells(1).Value) = "baidu.cn", 40), "second query")
