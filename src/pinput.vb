@@ -20,7 +20,7 @@ Public Class pInput
     Dim StrRight As String = ""
     Dim GetDoStr As String = ""
     Dim NewGetStr As String = ""
-    Dim BulidRun As Boolean = False
+    Dim BulidRun As Integer = 0
     Dim GetstrRun As Boolean = False
     Dim nowprice As Integer = 0
     Dim xuuprice As Integer = 0
@@ -68,15 +68,15 @@ Public Class pInput
         MoreDos1.Left = RunBox.Width - 220
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        BulidRun = False
         ' On the first run BulidTh and MyTh hold Nothing, so Abort throws; Resume Next lets the
-        ' handler go on. BulidRun is reset first so a worker stopped while holding the flag cannot
-        ' block the new run.
+        ' handler go on. BulidRun is reset after the aborts so a worker stopped while holding the
+        ' flag cannot block the new run.
         On Error Resume Next
         BulidTh.Abort()
         For D2 As Integer = 0 To 10
             MyTh(D2).Abort()
         Next
+        BulidRun = False
         NowDoid = 0
         DCount = 0
         DataGridView2.Rows.Clear()
@@ -136,8 +136,9 @@ Public Class pInput
             Dim Here_i As Integer = InStr(GetDoStr, ".")
             Dim Here_v As Integer = InStr(Here_i, GetDoStr, ",")
             On Error Resume Next
-            Dim DoInStr As String = Mid(GetDoStr, Here_i, Here_v - Here_i)
-            GetDoStr = Replace(GetDoStr, DoInStr, "")
+            '连逗号一起换，.in 才不会把 .info 切成 fo
+            Dim DoInStr As String = Mid(GetDoStr, Here_i, Here_v - Here_i + 1)
+            GetDoStr = Replace(GetDoStr, DoInStr, ",")
             System.Threading.Thread.Sleep(1000)
         End While
         GetstrRun = False
@@ -159,14 +160,14 @@ Public Class pInput
         For D1 As Double = 0 To DoStr_L_U
             For D2 As Double = 0 To DoStr_R_U
                 Dim NowLetDo As String = ""
-                ' NowDoid goes up before the row exists, and workers compare it with DCount, so a
-                ' claimed row may briefly have no grid row yet.
-                NowDoid = NowDoid + 1
-                Dim NowNumDo As Integer = NowDoid - 1
+                ' NowDoid goes up once the row exists, and workers compare it with DCount, so a
+                ' claimed row always has its grid row.
+                Dim NowNumDo As Integer = NowDoid
                 NowLetDo = NowNumDo & "|" & DoStr_L(D1) & DoStr_R(D2)
                 Dim GridViewCmd3_V As New DelegateHandler(AddressOf GridViewCmd3)
                 ' Sends "rowIndex|name" to the UI thread, where GridViewCmd3 splits it on "|".
                 Me.Invoke(GridViewCmd3_V, NowLetDo)
+                NowDoid = NowDoid + 1
             Next
         Next
     End Sub
@@ -179,10 +180,9 @@ Public Class pInput
         On Error Resume Next
         While DCount < AllDoNums
             Application.DoEvents()
-            If BulidRun = True Then
+            If Threading.Interlocked.Exchange(BulidRun, 1) = 1 Then '一次只有一个线程取号
                 Continue While
             Else
-                BulidRun = True
                 DCount = DCount + 1
                 Dim NumDo As Double = DCount - 1
                 If NowDoid >= DCount = False Then
@@ -191,10 +191,10 @@ Public Class pInput
                     Continue While
                 Else
                     BulidRun = False
-                    Dim SingDo As String = DataGridView2.Rows(NumDo).Cells(1).Value
-                    ' A row with a blank name gives its number back instead of being looked up.
+                    '行在界面线程上读
+                    Dim SingDo As String = Me.Invoke(New Func(Of String, Object)(AddressOf GetDomain), CStr(NumDo))
+                    ' A row with a blank name is passed over instead of being looked up.
                     If Trim(SingDo) = "" Then
-                        DCount = DCount - 1
                         Continue While
                     End If
                     Dim GridViewCmd1_V As New DelegateHandler(AddressOf GridViewCmd1)
@@ -209,6 +209,9 @@ Public Class pInput
                     Dim DelDate As String = "未知"
                     If DoCmd = "no" Then
                         IsReg = "未被注册"
+                    ElseIf DoCmd = "" Then
+                        '查询失败，不算已注册
+                        IsReg = "获取失败"
                     Else
                         IsReg = "已被注册"
                         Dim TimeArr As Array = Split(DoCmd, "|")
@@ -253,6 +256,9 @@ Public Class pInput
             End If
         End While
     End Sub
+    Private Function GetDomain(ByVal Para As String) As Object
+        Return DataGridView2.Rows(CInt(Para)).Cells(1).Value
+    End Function
     Private Sub GridViewCmd1(ByVal Para As String)
         Dim PD As Double = Para
         DataGridView2.Rows(PD).Cells(2).Value = "正在查询"

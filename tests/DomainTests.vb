@@ -109,6 +109,34 @@ Public Class DomainTests
     End Sub
 
     <Fact>
+    Public Sub AFailedLookupIsNotShownAsRegistered()
+        Dim Whois As String = Environment.GetEnvironmentVariable("DOASS_WHOIS")
+        ' Nothing answers on port 1, so every lookup fails.
+        Environment.SetEnvironmentVariable("DOASS_WHOIS", "127.0.0.1:1")
+        Dim Rule As New RuleDo, Single1 As New SingleDo, Typed As New pInput
+        Try
+            Rule.Show()
+            Single1.Show()
+            Typed.Show()
+            Rule.TextBox1.Text = "[163][1]"
+            Rule.Button1.PerformClick()
+            Single1.TextBox1.Text = "163"
+            Single1.Button1.PerformClick()
+            Typed.TextBox1.Text = "1631"
+            Typed.Button1.PerformClick()
+            Assert.True(WaitFor(Function() AllDone(Rule.DataGridView2, 1) AndAlso AllDone(Single1.DataGridView2, 14) AndAlso AllDone(Typed.DataGridView2, 1), 40), "not every name was tried")
+            For Each Grid In {Rule.DataGridView2, Single1.DataGridView2, Typed.DataGridView2}
+                Assert.All(Rows(Grid), Sub(R) Assert.Equal("获取失败", CStr(R.Cells(3).Value)))
+            Next
+        Finally
+            Environment.SetEnvironmentVariable("DOASS_WHOIS", Whois)
+            Rule.Close()
+            Single1.Close()
+            Typed.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub InputQueryChecksTypedAndImportedNamesAndSavesTheFreeOnes()
         Dim Screen As New pInput
         Screen.Show()
@@ -119,9 +147,10 @@ Public Class DomainTests
                       "missu4.com|查询结束|未被注册|未知|未知|未知"}, Rows(Screen.DataGridView2).Select(Function(R) Cells(R)))
         Assert.Equal({"missu4.com"}, Screen.NoDoList.Items.Cast(Of Object)().Select(Function(I) CStr(I)))
 
-        ' A domain list is imported (a paid user's button); its names lose their suffixes, long ones too.
+        ' A domain list is imported (a paid user's button); its names lose their suffixes, long ones
+        ' too, and a short one (.in) leaves a longer one (.info) whole.
         Dim ListFile As String = IO.Path.Combine(IO.Path.GetTempPath(), "doass-list4.txt")
-        IO.File.WriteAllText(ListFile, "ilove.com" & vbCrLf & "free4x.info" & vbCrLf & "1631.com.cn" & vbCrLf)
+        IO.File.WriteAllText(ListFile, "ilove.in" & vbCrLf & "free4x.info" & vbCrLf & "1631.com.cn" & vbCrLf)
         Dim Chooser As New Timer With {.Interval = 100}
         AddHandler Chooser.Tick, Sub()
                                      For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().ToList()
