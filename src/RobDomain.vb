@@ -120,6 +120,7 @@ Public Class RobDomain
                 Me.NoRegDoBox1._ThisDomain = SelectDomain
             Else
                 MsgBox("该域名不在本站可注册域名范围内")
+                Exit Sub
             End If
             Me.NoRegDoBox1._Vistable = True
         End If
@@ -219,8 +220,7 @@ Public Class RobDomain
         On Error Resume Next
         While SingleRun = True
             Threading.Thread.Sleep(100)
-            Dim Do1 As Integer = NowDoid + 1
-            NowDoid = Do1
+            Dim Do1 As Integer = Threading.Interlocked.Increment(NowDoid) '一次只有一个线程取号
             Dim Dorowid As Integer = Do1 - 1
             Application.DoEvents()
             If Do1 > UBound(ListArr, 1) Then

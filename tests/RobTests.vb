@@ -69,6 +69,18 @@ Public Class RobTests
     End Sub
 
     <Fact>
+    Public Sub AFreeNameOfThirtyYuanOrLessOpensNoOrderBox()
+        Dim Rob As RobDomain = Open(OrderTests.LogIn("rob67cheap", 0), "rob67cheap.mobi")
+        Dim Grid As DataGridView = Rob.DataGridView2
+        Grid.CurrentCell = Grid.Rows(0).Cells(3)
+        Dim Click As MethodInfo = GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        ' mobi costs 28 yuan
+        Assert.Equal({"该域名不在本站可注册域名范围内"}, Messages(Sub() Click.Invoke(Grid, {New DataGridViewCellEventArgs(3, 0)}), DialogResult.OK))
+        Assert.False(Rob.NoRegDoBox1.Visible)
+        OrderTests.Done(Rob)
+    End Sub
+
+    <Fact>
     Public Sub UnpaidUsersHaveFiveThreadsAndNeedThePrepayment()
         Dim Acc As Stubs.Account = OrderTests.LogIn("rob67poor", 10000)
         Dim Rob As RobDomain = Open(Acc, "rob67p1.com", "rob67p2.cn")
