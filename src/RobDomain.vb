@@ -175,7 +175,8 @@ Public Class RobDomain
             If CBool(roll) = True Then
                 RunDoList = RunDoList & "|" & doed
             Else
-                RunDoList = Replace(RunDoList, "|" & doed, "|")
+                RunDoList = Replace(RunDoList & "|", "|" & doed & "|", "|") '整项去掉，a.com 不动 a.com.cn
+                RunDoList = Strings.Left(RunDoList, Len(RunDoList) - 1)
             End If
         Next
         While InStr(RunDoList, "||") <> 0
@@ -291,13 +292,17 @@ Public Class RobDomain
 
     Private Sub GetDoStgIng()
         While Len(RunDoList) >= 3
-            Dim GetDoList As Array = Split(RunDoList, "|")
-            Dim GetTrow As Integer = UBound(GetDoList, 1)
-            Dim RobNo As Integer = RobNoNum + 1     '准备执行下一项
-            If RobNo > GetTrow Then
-                RobNo = 1
-            End If
-            RobNoNum = RobNo
+            Dim GetDoList As Array, RobNo As Integer
+            SyncLock ThRob '一次只有一个线程取号、写日志、改列表
+                GetDoList = Split(RunDoList, "|")
+                Dim GetTrow As Integer = UBound(GetDoList, 1)
+                If GetTrow < 1 Then Exit While '别的线程刚去掉了最后一项
+                RobNo = RobNoNum + 1     '准备执行下一项
+                If RobNo > GetTrow Then
+                    RobNo = 1
+                End If
+                RobNoNum = RobNo
+            End SyncLock
             Dim GetDomain As String = GetDoList(RobNo)
             Dim DoResult As String = myDoCmd.GetStatus(GetDomain)
             If DoResult = "" Then
@@ -305,14 +310,19 @@ Public Class RobDomain
                 Dim delegateAgent As New DelegateHandler(AddressOf DoRegFn)
                 Me.Invoke(delegateAgent, GetDomain)
             End If
-            RobLog = RobLog & vbCrLf & "::::" & GetDomain & "::::" & DoResult
-            If RobLog.Length > 600 Then
-                RobLog = Strings.Right(RobLog, 600)
-            End If
+            SyncLock ThRob
+                RobLog = RobLog & vbCrLf & "::::" & GetDomain & "::::" & DoResult
+                If RobLog.Length > 600 Then
+                    RobLog = Strings.Right(RobLog, 600)
+                End If
+            End SyncLock
             Dim delegateAgentLog As New DelegateHandler(AddressOf RobLogPrint)
             Me.Invoke(delegateAgentLog, RobLog)
             If InStr(DoResult, "pending") <= 0 Then
-                RunDoList = Replace(Replace(RunDoList, "|" & GetDomain, ""), "。pending", "")
+                SyncLock ThRob
+                    RunDoList = Replace(Replace(RunDoList & "|", "|" & GetDomain & "|", "|"), "。pending", "") '整项去掉，a.com 不动 a.com.cn
+                    RunDoList = Strings.Left(RunDoList, Len(RunDoList) - 1)
+                End SyncLock
             End If
         End While
     End Sub

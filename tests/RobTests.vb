@@ -102,6 +102,29 @@ Public Class RobTests
     End Sub
 
     <Fact>
+    Public Sub AnUncheckedNameLeavesTheCheckedNameItBegins()
+        Dim Rob As RobDomain = Open(OrderTests.LogIn("rob67pfx", 0), "rob67pfx.com.cn", "rob67pfx.com")
+        Rob.DataGridView2.Rows(1).Cells(13).Value = False
+        Rob.TextBox2.Text = "rob67pw"
+        Assert.StartsWith("你当前选择了1个抢注任务，需要支付39元预付金", Messages(Sub() Rob.Button1.PerformClick()).Single())
+        OrderTests.Done(Rob)
+    End Sub
+
+    <Fact>
+    Public Sub ANameLeavingTheWatchLeavesTheNameItBeginsWatched()
+        Dim Acc As Stubs.Account = OrderTests.LogIn("rob67twin", 20000)
+        Stubs.Store.Registry("rob67twin.com") = New Stubs.Registration With {.Name = "rob67twin.com", .Created = #2010-01-01#, .Status = "ok"}
+        Stubs.Store.Registry("rob67twin.com.cn") = New Stubs.Registration With {.Name = "rob67twin.com.cn", .Created = #2010-01-01#, .Status = "pendingDelete", .DeleteAt = Now.AddSeconds(6)}
+        Dim Rob As RobDomain = Open(Acc, "rob67twin.com.cn", "rob67twin.com")
+        Rob.TextBox2.Text = "rob67pw"
+        Assert.Empty(Messages(Sub() Rob.Button1.PerformClick()))
+        Dim Watch As Threading.Thread() = GetType(RobDomain).GetField("ThRob", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Rob)
+        Assert.True(WaitFor(Function() Watch.All(Function(T) T Is Nothing OrElse Not T.IsAlive), 40))
+        Assert.Equal({"rob67twin.com.cn"}, Acc.Domains)
+        OrderTests.Done(Rob)
+    End Sub
+
+    <Fact>
     Public Sub StartWatchesAndRegistersANameDeletedDuringTheWatch()
         Dim Acc As Stubs.Account = OrderTests.LogIn("rob67go", 20000)
         Stubs.Store.Registry("rob67gone.com") = New Stubs.Registration With {.Name = "rob67gone.com", .Created = #2010-01-01#, .Updated = #2025-11-01#,
