@@ -307,8 +307,7 @@ Public Class RobDomain
             Dim DoResult As String = myDoCmd.GetStatus(GetDomain)
             If DoResult = "" Then
                 DoResult = "好机会，该域名已经被删除，已经发送注册请求，神给我力量吧。pending"
-                Dim delegateAgent As New DelegateHandler(AddressOf DoRegFn)
-                Me.Invoke(delegateAgent, GetDomain)
+                DoRegFn(GetDomain)
             End If
             SyncLock ThRob
                 RobLog = RobLog & vbCrLf & "::::" & GetDomain & "::::" & DoResult
@@ -333,7 +332,7 @@ Public Class RobDomain
         Dim UrlStr As String = "http://domainhost.example/softcilent/domain_reg.asp?action=softdoreg&userid=" & CUSER & "&password=" & MD5X(CPASS, 32) & "&domain=" & Tdomain & "&years=1&dopwd=" & DoPassWord
         Dim GetUrlstr As New GetHtml
         Dim GetDoResult As String = GetUrlstr.GetHTML(UrlStr, "GB2312")
-        TextBox3.Text = TextBox3.Text & vbCrLf & "::::" & Tdomain & "::::" & GetDoResult
+        Me.Invoke(New MethodInvoker(Sub() TextBox3.Text = TextBox3.Text & vbCrLf & "::::" & Tdomain & "::::" & GetDoResult)) '注册在抢注线程上做，界面不卡
     End Sub
 
     Private Sub RobLogPrint(ByVal PrinStr As String)
