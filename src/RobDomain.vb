@@ -45,6 +45,9 @@ Public Class RobDomain
     Dim CpList As Array = Split(CPRICE, "|")
 
     Private Sub GetDoList()
+        For Each OldTh As Threading.Thread In MyTh.Concat(ThPv).Concat(ThPr) '上次载入的查询线程先停下，新的再开
+            If OldTh IsNot Nothing Then OldTh.Abort() : OldTh.Join()
+        Next
         NowDoid = 0
         Try
             Dim MyUrl As String = "http://domainhost.example/softcilent/userlogin.asp?action=getqd&userid=" & CUSER & "&password=" & CPASS
@@ -219,7 +222,8 @@ Public Class RobDomain
     Private Sub TsoDomain()
         Dim ListArr As Array = Split(DoList, "|")
         On Error Resume Next
-        While SingleRun = True
+        ' Under Mono On Error Resume Next swallows GetDoList's abort, so the loop ends on it.
+        While SingleRun = True AndAlso (Threading.Thread.CurrentThread.ThreadState And Threading.ThreadState.AbortRequested) = 0
             Threading.Thread.Sleep(100)
             Dim Do1 As Integer = Threading.Interlocked.Increment(NowDoid) '一次只有一个线程取号
             Dim Dorowid As Integer = Do1 - 1

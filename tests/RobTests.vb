@@ -53,6 +53,20 @@ Public Class RobTests
     End Sub
 
     <Fact>
+    Public Sub ANameAddedWhileTheListIsCheckedIsCheckedToo()
+        Dim Acc As Stubs.Account = OrderTests.LogIn("rob67busy", 0)
+        Acc.RobList.AddRange({"163.com", "rob67busy1.com", "rob67busy2.com"})
+        Dim Rob As New RobDomain
+        Rob.Show()
+        Activate(Rob)
+        Assert.True(WaitFor(Function() Rob.DataGridView2.Rows.Count = 3))
+        Rob.TextBox1.Text = "rob67busy3.com"
+        Rob.Button2.PerformClick()
+        Assert.True(WaitFor(Function() Rob.DataGridView2.Rows.Count = 4 AndAlso Rows(Rob).All(Function(R) CStr(R.Cells(2).Value) = "查询结束"), 30), Names(Rob))
+        OrderTests.Done(Rob)
+    End Sub
+
+    <Fact>
     Public Sub DeletingATaskRemovesIt()
         Dim Acc As Stubs.Account = OrderTests.LogIn("rob67del", 0)
         Dim Rob As RobDomain = Open(Acc, "163.com", "rob67del.com")
