@@ -349,7 +349,7 @@ Public Class RobDomain
     Private Sub GetMainPr()
         Try
             Dim DoNum = 0
-            While DoNum < UBound(WhoisArr, 1) - 1
+            While DoNum < UBound(Split(DoList, "|"), 1) '任务列表有几项查几项
                 DoNum = DoNum + 1
                 Application.DoEvents()
                 Dim DoRc As Array = Split(DoList, "|")
@@ -372,7 +372,7 @@ Public Class RobDomain
     Private Sub GetOtrPrs()
         Try
             Dim DoNum = 0
-            While DoNum < UBound(WhoisArr, 1) - 1
+            While DoNum < UBound(Split(DoList, "|"), 1) '任务列表有几项查几项
                 DoNum = DoNum + 1
                 Application.DoEvents()
                 Dim DoRc As Array = Split(DoList, "|")
