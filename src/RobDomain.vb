@@ -45,6 +45,9 @@ Public Class RobDomain
     Dim CpList As Array = Split(CPRICE, "|")
 
     Private Sub GetDoList()
+        For Each OldTh As Threading.Thread In MyTh.Concat(ThPv).Concat(ThPr) '上次载入的查询线程先停下，新的再开
+            If OldTh IsNot Nothing Then OldTh.Abort() : OldTh.Join()
+        Next
         NowDoid = 0
         Try
             Dim MyUrl As String = "http://domainhost.example/softcilent/userlogin.asp?action=getqd&userid=" & CUSER & "&password=" & CPASS
@@ -120,6 +123,7 @@ Public Class RobDomain
                 Me.NoRegDoBox1._ThisDomain = SelectDomain
             Else
                 MsgBox("该域名不在本站可注册域名范围内")
+                Exit Sub
             End If
             Me.NoRegDoBox1._Vistable = True
         End If
@@ -174,7 +178,8 @@ Public Class RobDomain
             If CBool(roll) = True Then
                 RunDoList = RunDoList & "|" & doed
             Else
-                RunDoList = Replace(RunDoList, "|" & doed, "|")
+                RunDoList = Replace(RunDoList & "|", "|" & doed & "|", "|") '整项去掉，a.com 不动 a.com.cn
+                RunDoList = Strings.Left(RunDoList, Len(RunDoList) - 1)
             End If
         Next
         While InStr(RunDoList, "||") <> 0
@@ -217,10 +222,10 @@ Public Class RobDomain
     Private Sub TsoDomain()
         Dim ListArr As Array = Split(DoList, "|")
         On Error Resume Next
-        While SingleRun = True
+        ' Under Mono On Error Resume Next swallows GetDoList's abort, so the loop ends on it.
+        While SingleRun = True AndAlso (Threading.Thread.CurrentThread.ThreadState And Threading.ThreadState.AbortRequested) = 0
             Threading.Thread.Sleep(100)
-            Dim Do1 As Integer = NowDoid + 1
-            NowDoid = Do1
+            Dim Do1 As Integer = Threading.Interlocked.Increment(NowDoid) '一次只有一个线程取号
             Dim Dorowid As Integer = Do1 - 1
             Application.DoEvents()
             If Do1 > UBound(ListArr, 1) Then
@@ -291,28 +296,36 @@ Public Class RobDomain
 
     Private Sub GetDoStgIng()
         While Len(RunDoList) >= 3
-            Dim GetDoList As Array = Split(RunDoList, "|")
-            Dim GetTrow As Integer = UBound(GetDoList, 1)
-            Dim RobNo As Integer = RobNoNum + 1     '准备执行下一项
-            If RobNo > GetTrow Then
-                RobNo = 1
-            End If
-            RobNoNum = RobNo
+            Dim GetDoList As Array, RobNo As Integer
+            SyncLock ThRob '一次只有一个线程取号、写日志、改列表
+                GetDoList = Split(RunDoList, "|")
+                Dim GetTrow As Integer = UBound(GetDoList, 1)
+                If GetTrow < 1 Then Exit While '别的线程刚去掉了最后一项
+                RobNo = RobNoNum + 1     '准备执行下一项
+                If RobNo > GetTrow Then
+                    RobNo = 1
+                End If
+                RobNoNum = RobNo
+            End SyncLock
             Dim GetDomain As String = GetDoList(RobNo)
             Dim DoResult As String = myDoCmd.GetStatus(GetDomain)
             If DoResult = "" Then
                 DoResult = "好机会，该域名已经被删除，已经发送注册请求，神给我力量吧。pending"
-                Dim delegateAgent As New DelegateHandler(AddressOf DoRegFn)
-                Me.Invoke(delegateAgent, GetDomain)
+                DoRegFn(GetDomain)
             End If
-            RobLog = RobLog & vbCrLf & "::::" & GetDomain & "::::" & DoResult
-            If RobLog.Length > 600 Then
-                RobLog = Strings.Right(RobLog, 600)
-            End If
+            SyncLock ThRob
+                RobLog = RobLog & vbCrLf & "::::" & GetDomain & "::::" & DoResult
+                If RobLog.Length > 600 Then
+                    RobLog = Strings.Right(RobLog, 600)
+                End If
+            End SyncLock
             Dim delegateAgentLog As New DelegateHandler(AddressOf RobLogPrint)
             Me.Invoke(delegateAgentLog, RobLog)
             If InStr(DoResult, "pending") <= 0 Then
-                RunDoList = Replace(Replace(RunDoList, "|" & GetDomain, ""), "。pending", "")
+                SyncLock ThRob
+                    RunDoList = Replace(Replace(RunDoList & "|", "|" & GetDomain & "|", "|"), "。pending", "") '整项去掉，a.com 不动 a.com.cn
+                    RunDoList = Strings.Left(RunDoList, Len(RunDoList) - 1)
+                End SyncLock
             End If
         End While
     End Sub
@@ -323,7 +336,7 @@ Public Class RobDomain
         Dim UrlStr As String = "http://domainhost.example/softcilent/domain_reg.asp?action=softdoreg&userid=" & CUSER & "&password=" & MD5X(CPASS, 32) & "&domain=" & Tdomain & "&years=1&dopwd=" & DoPassWord
         Dim GetUrlstr As New GetHtml
         Dim GetDoResult As String = GetUrlstr.GetHTML(UrlStr, "GB2312")
-        TextBox3.Text = TextBox3.Text & vbCrLf & "::::" & Tdomain & "::::" & GetDoResult
+        Me.Invoke(New MethodInvoker(Sub() TextBox3.Text = TextBox3.Text & vbCrLf & "::::" & Tdomain & "::::" & GetDoResult)) '注册在抢注线程上做，界面不卡
     End Sub
 
     Private Sub RobLogPrint(ByVal PrinStr As String)
@@ -336,7 +349,7 @@ Public Class RobDomain
     Private Sub GetMainPr()
         Try
             Dim DoNum = 0
-            While DoNum < UBound(WhoisArr, 1) - 1
+            While DoNum < UBound(Split(DoList, "|"), 1) '任务列表有几项查几项
                 DoNum = DoNum + 1
                 Application.DoEvents()
                 Dim DoRc As Array = Split(DoList, "|")
@@ -359,7 +372,7 @@ Public Class RobDomain
     Private Sub GetOtrPrs()
         Try
             Dim DoNum = 0
-            While DoNum < UBound(WhoisArr, 1) - 1
+            While DoNum < UBound(Split(DoList, "|"), 1) '任务列表有几项查几项
                 DoNum = DoNum + 1
                 Application.DoEvents()
                 Dim DoRc As Array = Split(DoList, "|")

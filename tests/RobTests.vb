@@ -53,6 +53,20 @@ Public Class RobTests
     End Sub
 
     <Fact>
+    Public Sub ANameAddedWhileTheListIsCheckedIsCheckedToo()
+        Dim Acc As Stubs.Account = OrderTests.LogIn("rob67busy", 0)
+        Acc.RobList.AddRange({"163.com", "rob67busy1.com", "rob67busy2.com"})
+        Dim Rob As New RobDomain
+        Rob.Show()
+        Activate(Rob)
+        Assert.True(WaitFor(Function() Rob.DataGridView2.Rows.Count = 3))
+        Rob.TextBox1.Text = "rob67busy3.com"
+        Rob.Button2.PerformClick()
+        Assert.True(WaitFor(Function() Rob.DataGridView2.Rows.Count = 4 AndAlso Rows(Rob).All(Function(R) CStr(R.Cells(2).Value) = "查询结束"), 30), Names(Rob))
+        OrderTests.Done(Rob)
+    End Sub
+
+    <Fact>
     Public Sub DeletingATaskRemovesIt()
         Dim Acc As Stubs.Account = OrderTests.LogIn("rob67del", 0)
         Dim Rob As RobDomain = Open(Acc, "163.com", "rob67del.com")
@@ -65,6 +79,18 @@ Public Class RobTests
         ' the window is active again when the message box closes
         Activate(Rob)
         Assert.True(WaitFor(Function() Names(Rob) = "163.com"), Names(Rob))
+        OrderTests.Done(Rob)
+    End Sub
+
+    <Fact>
+    Public Sub AFreeNameOfThirtyYuanOrLessOpensNoOrderBox()
+        Dim Rob As RobDomain = Open(OrderTests.LogIn("rob67cheap", 0), "rob67cheap.mobi")
+        Dim Grid As DataGridView = Rob.DataGridView2
+        Grid.CurrentCell = Grid.Rows(0).Cells(3)
+        Dim Click As MethodInfo = GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.NonPublic Or BindingFlags.Instance)
+        ' mobi costs 28 yuan
+        Assert.Equal({"该域名不在本站可注册域名范围内"}, Messages(Sub() Click.Invoke(Grid, {New DataGridViewCellEventArgs(3, 0)}), DialogResult.OK))
+        Assert.False(Rob.NoRegDoBox1.Visible)
         OrderTests.Done(Rob)
     End Sub
 
@@ -86,6 +112,29 @@ Public Class RobTests
         Threading.Thread.Sleep(500)
         Application.DoEvents()
         Assert.Equal("", Rob.TextBox3.Text)
+        OrderTests.Done(Rob)
+    End Sub
+
+    <Fact>
+    Public Sub AnUncheckedNameLeavesTheCheckedNameItBegins()
+        Dim Rob As RobDomain = Open(OrderTests.LogIn("rob67pfx", 0), "rob67pfx.com.cn", "rob67pfx.com")
+        Rob.DataGridView2.Rows(1).Cells(13).Value = False
+        Rob.TextBox2.Text = "rob67pw"
+        Assert.StartsWith("你当前选择了1个抢注任务，需要支付39元预付金", Messages(Sub() Rob.Button1.PerformClick()).Single())
+        OrderTests.Done(Rob)
+    End Sub
+
+    <Fact>
+    Public Sub ANameLeavingTheWatchLeavesTheNameItBeginsWatched()
+        Dim Acc As Stubs.Account = OrderTests.LogIn("rob67twin", 20000)
+        Stubs.Store.Registry("rob67twin.com") = New Stubs.Registration With {.Name = "rob67twin.com", .Created = #2010-01-01#, .Status = "ok"}
+        Stubs.Store.Registry("rob67twin.com.cn") = New Stubs.Registration With {.Name = "rob67twin.com.cn", .Created = #2010-01-01#, .Status = "pendingDelete", .DeleteAt = Now.AddSeconds(6)}
+        Dim Rob As RobDomain = Open(Acc, "rob67twin.com.cn", "rob67twin.com")
+        Rob.TextBox2.Text = "rob67pw"
+        Assert.Empty(Messages(Sub() Rob.Button1.PerformClick()))
+        Dim Watch As Threading.Thread() = GetType(RobDomain).GetField("ThRob", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Rob)
+        Assert.True(WaitFor(Function() Watch.All(Function(T) T Is Nothing OrElse Not T.IsAlive), 40))
+        Assert.Equal({"rob67twin.com.cn"}, Acc.Domains)
         OrderTests.Done(Rob)
     End Sub
 
