@@ -320,6 +320,9 @@ Public Class English
                 End If
                 System.Threading.Thread.Sleep(10)
             End While
+        Else
+            ' No name can be made, so the workers have nothing to wait for and end.
+            AllDoNums = 0
         End If
     End Sub
     Private Sub TsoDomain()
@@ -337,8 +340,8 @@ Public Class English
 
 
         ' The eleven workers share DCount as the next row to check, and they stop once it reaches
-        ' AllDoNums.
-        Do While (DCount < AllDoNums)
+        ' AllDoNums, or on Button2's abort, which On Error Resume Next swallows under Mono.
+        Do While (DCount < AllDoNums) AndAlso (System.Threading.Thread.CurrentThread.ThreadState And System.Threading.ThreadState.AbortRequested) = 0
             System.Windows.Forms.Application.DoEvents()
             ' BulidRun marks a claim in progress. A worker that finds it set goes straight back to
             ' the loop test without sleeping.
@@ -352,13 +355,15 @@ Public Class English
                 DCount = DCount - 1
                 BulidRun = False
             Else
-                BulidRun = False
                 nowdo = DataGridView2.Rows(RegPrintNu).Cells(1).Value
 
-                ' A blank name also hands the claim back, so the same row is tried again.
+                ' A blank name also hands the claim back, so the same row is tried again; the claim
+                ' is released after that.
                 If Trim(nowdo) = "" Then
                     DCount = DCount - 1
+                    BulidRun = False
                 Else
+                    BulidRun = False
                     Dim DH1 As New DelegateHandler(AddressOf GridViewCmd1) : Me.Invoke(DH1, CStr(RegPrintNu))
                     IsZcOka = myDoCmd.DoMainIsReg(nowdo)
                     Dim ReArr As Array
@@ -367,12 +372,14 @@ Public Class English
                     BeginTime = "未知"
                     ExpireTime = "未知"
                     RegTimes = "未知"
-                    ' "no" means free. Any other result is split on "|", and fields 0, 1 and 2
-                    ' feed ExpireTime, BeginTime and RegTimes. UPERR, CRERR and EXERR each mark
-                    ' one field that could not be read. Fewer than three fields leaves all three
-                    ' unknown.
+                    ' "no" means free and "" a failed lookup. Any other result is split on "|",
+                    ' and fields 0, 1 and 2 feed ExpireTime, BeginTime and RegTimes. UPERR, CRERR
+                    ' and EXERR each mark one field that could not be read. Fewer than three
+                    ' fields leaves all three unknown.
                     If IsZcOka = "no" Then
                         ReAllreg = "未被注册"
+                    ElseIf IsZcOka = "" Then
+                        ReAllreg = "查询失败"
                     Else
                         ReAllreg = "已被注册"
                         ReArr = Split(IsZcOka, "|")
@@ -584,7 +591,12 @@ RA:
         Next
         FileName = Application.StartupPath & "\英语域名查询结果\" & TIMEFILE()
         Call RemDolist(FileName, StrInfo)
-        MsgBox("文件保存成功，路径为：" & FileName)
+        ' Its errors are passed over, so the file itself shows whether it was written.
+        If blnFileExist(FileName) Then
+            MsgBox("文件保存成功，路径为：" & FileName)
+        Else
+            MsgBox("文件保存失败，路径为：" & FileName)
+        End If
     End Sub
     ''' <summary>
     ''' A missing file is first created holding one blank line, then writetext receives the text.

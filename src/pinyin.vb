@@ -311,6 +311,8 @@ Public Class pinyin
         Dim InputStrChg As String = myDoCmd.ChgStr(InputStr)
         '*******获得合法字符串**************
         If myDoCmd.vilidate(InputStrChg) = False Then
+            ' No name can be made, so the workers have nothing to wait for and end.
+            AllDoNums = 0
             Exit Sub
         Else
             DCArr = Split(InputStrChg, "|")
@@ -389,7 +391,8 @@ Public Class pinyin
         ' throw for that cross-thread access.
         Control.CheckForIllegalCrossThreadCalls = False
         On Error Resume Next
-        While True
+        ' Under Mono On Error Resume Next swallows the abort of Button2, so the loop ends on it.
+        While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             If DCount >= AllDoNums Then
                 Exit Sub
             End If
@@ -403,17 +406,19 @@ Public Class pinyin
                     DCount -= 1
                     BulidRun = False
                 Else '这里开始执行命令查询列表，减少了域名数的等待时间
-                    BulidRun = False
                     Dim DoName As String = DataGridView2.Rows(mydelloc).Cells(1).Value
+                    ' A blank row is handed back before the claim is released, like the one above.
                     If Trim(DoName) = "" Then
                         DCount -= 1
+                        BulidRun = False
                     Else
+                        BulidRun = False
                         Dim mymuop As DelegateHandler
                         mymuop = New DelegateHandler(AddressOf GridViewCmd1)
                         Me.Invoke(mymuop, CStr(mydelloc))
-                        ' "no" means unregistered. Any other answer is split on "|" into three
-                        ' dates at indices 0, 1 and 2. UPERR, CRERR or EXERR in a slot marks a
-                        ' date that could not be read.
+                        ' "no" means unregistered and "" a failed lookup. Any other answer is split
+                        ' on "|" into three dates at indices 0, 1 and 2. UPERR, CRERR or EXERR in a
+                        ' slot marks a date that could not be read.
                         Dim myDoStr As String = myDoCmd.DoMainIsReg(DoName)
                         Dim myinf As String = "no"
                         Dim myInfArr As Array
@@ -424,6 +429,8 @@ Public Class pinyin
                         Czinfo3 = "未知"
                         If myDoStr = "no" Then
                             myinf = "未被注册"
+                        ElseIf myDoStr = "" Then
+                            myinf = "查询失败"
                         Else
                             myinf = "已被注册"
                             myInfArr = Split(myDoStr, "|")
@@ -629,7 +636,12 @@ Public Class pinyin
         ' TIMEFILE().
         Dim TxtPath As String = Application.StartupPath & "\拼音域名查询结果\" & TIMEFILE()
         RemDolist(TxtPath, mystr)
-        MsgBox("文件保存成功，路径为：" & TxtPath)
+        ' Its errors are passed over, so the file itself shows whether it was written.
+        If blnFileExist(TxtPath) Then
+            MsgBox("文件保存成功，路径为：" & TxtPath)
+        Else
+            MsgBox("文件保存失败，路径为：" & TxtPath)
+        End If
     End Sub
     Private Sub RemDolist(ByVal TxtPath As String, ByVal TxtValue As String)
         Dim newstr As String

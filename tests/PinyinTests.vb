@@ -146,6 +146,92 @@ Public Class PinyinTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub NoSuffixChosenMakesNoNamesAndTheWorkersEnd()
+        Dim P As pinyin = OpenPinyin("i", "AB", "P1")
+        Dim E As New English
+        E.Show()
+        Try
+            ClickLength(E, 3)
+            ' Every suffix unticked: the names cannot be made.
+            P.MoreDos1.MySelDoList = ""
+            E.MoreDos1.MySelDoList = ""
+            P.Button2.PerformClick()
+            E.Button2.PerformClick()
+            Assert.True(WaitFor(Function() Workers(P).Concat(Workers(E)).All(Function(T) Not T.IsAlive), 10))
+            Assert.Equal(0, P.DataGridView2.Rows.Count + E.DataGridView2.Rows.Count)
+        Finally
+            CloseQuery(P)
+            CloseQuery(E)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AFailedLookupIsNotShownAsRegistered()
+        Dim Whois As String = Environment.GetEnvironmentVariable("DOASS_WHOIS")
+        Dim P As pinyin = OpenPinyin("i", "AB", "P1")
+        Dim E As New English
+        E.Show()
+        Try
+            E.TextBox1.Text = "i"
+            ClickLength(E, 3)
+            ' Nothing listens on port 1, so every lookup fails.
+            Environment.SetEnvironmentVariable("DOASS_WHOIS", "127.0.0.1:1")
+            P.Button2.PerformClick()
+            E.Button2.PerformClick()
+            Assert.True(WaitFor(Function() Workers(P).All(Function(T) Not T.IsAlive) AndAlso
+                                    CStr(E.DataGridView2.Rows(0).Cells(2).Value) = "查询结束", 30))
+            Assert.Equal(4, P.DataGridView2.Rows.Count)
+            Assert.All(P.DataGridView2.Rows.Cast(Of DataGridViewRow)(), Sub(R) Assert.Equal("查询失败", CStr(R.Cells(3).Value)))
+            Assert.Equal("查询失败", CStr(E.DataGridView2.Rows(0).Cells(3).Value))
+            Assert.Empty(P.NoDoList.Items.Cast(Of String)().Concat(E.NoDoList.Items.Cast(Of String)()))
+        Finally
+            Environment.SetEnvironmentVariable("DOASS_WHOIS", Whois)
+            CloseQuery(P)
+            CloseQuery(E)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SavingWithoutTheResultsFolderSaysItFailed()
+        Dim P As New pinyin
+        Dim E As New English
+        P.Show()
+        E.Show()
+        Try
+            For Each Folder As String In {"拼音域名查询结果", "英语域名查询结果"}
+                Dim Path As String = IO.Path.Combine(Application.StartupPath, Folder)
+                If IO.Directory.Exists(Path) Then IO.Directory.Delete(Path, True)
+            Next
+            Dim Said As List(Of String) = Messages(Sub() P.Button3.PerformClick(), DialogResult.OK)
+            Said.AddRange(Messages(Sub() E.Button3.PerformClick(), DialogResult.OK))
+            Assert.Equal(2, Said.Count)
+            Assert.All(Said, Sub(S) Assert.StartsWith("文件保存失败", S))
+        Finally
+            P.Close()
+            E.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ARunAgainEndsTheFirstRunsWorkers()
+        Dim P As pinyin = OpenPinyin("i,u", "AB", "P0")
+        Dim E As New English
+        E.Show()
+        Try
+            ClickLength(E, 3)
+            P.Button2.PerformClick()
+            E.Button2.PerformClick()
+            Dim First As List(Of Thread) = Workers(P).Concat(Workers(E)).ToList()
+            P.Button2.PerformClick()
+            E.Button2.PerformClick()
+            Assert.True(WaitFor(Function() First.All(Function(T) Not T.IsAlive), 3))
+        Finally
+            CloseQuery(P)
+            CloseQuery(E)
+        End Try
+    End Sub
+
     ''' <summary>Opens pinyin with the prefixes, the pattern and the sets chosen on its pickers.</summary>
     Private Function OpenPinyin(ByVal Prefixes As String, ByVal Pattern As String, ByVal ParamArray Sets() As String) As pinyin
         Dim F As New pinyin
