@@ -140,6 +140,8 @@ Public Class English
                     myEE(labelIndex) = myEE(labelIndex) & "," & DoName
                 End If
             End While
+            ADOReader.Close()
+            Conn.Close()
             MYEES(labelIndex) = True
         End If
         ' Index 10 becomes 0 so nothing is appended. ReplacePstr only handles E1 to E9, and an

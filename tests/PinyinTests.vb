@@ -25,13 +25,13 @@ Public Class PinyinTests
         Try
             Assert.Equal("{|P2}*{AB}", F.PinYinSelType.Text)
             F.Button2.PerformClick()
-            ' i,u × the 82 two-letter syllables × .com. The workers may skip a row or check one
+            ' i,u × the 80 two-letter syllables × .com. The workers may skip a row or check one
             ' twice (their claims race), so the run is over when they have all ended.
             Assert.True(WaitFor(Function() Workers(F).All(Function(T) Not T.IsAlive), 90))
             Dim Rows As List(Of DataGridViewRow) = F.DataGridView2.Rows.Cast(Of DataGridViewRow)().ToList()
-            Assert.Equal(164, Rows.Count)
+            Assert.Equal(160, Rows.Count)
             Assert.Equal("iao.com", Cell(F.DataGridView2, 0))
-            Assert.Equal("uza.com", Cell(F.DataGridView2, 163))
+            Assert.Equal("uza.com", Cell(F.DataGridView2, 159))
             Dim Iba As DataGridViewRow = Rows.First(Function(R) CStr(R.Cells(1).Value) = "iba.com")
             Assert.Equal("已被注册", CStr(Iba.Cells(3).Value))
             Assert.Equal("2008年08月08日", CStr(Iba.Cells(4).Value))

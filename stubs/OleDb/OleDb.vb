@@ -35,6 +35,10 @@ Namespace Global.System.Data.OleDb
             _Sqlite.Open()
         End Sub
 
+        Public Sub Close()
+            If _Sqlite IsNot Nothing Then _Sqlite.Close()
+        End Sub
+
         Private Shared Function IsSqlite(ByVal FileName As String) As Boolean
             If Not IO.File.Exists(FileName) Then Return False
             Dim Head(15) As Byte
@@ -179,6 +183,10 @@ Namespace Global.System.Data.OleDb
             _Index += 1
             Return _Index < _Rows.Count
         End Function
+
+        ''' <summary>The rows are read at once, so there is nothing left open.</summary>
+        Public Sub Close()
+        End Sub
 
         Default Public ReadOnly Property Item(ByVal Ordinal As Integer) As Object
             Get
