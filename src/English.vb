@@ -540,6 +540,8 @@ RA:
     End Sub
 
     Private Sub DataGridView2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView2.Click
+        ' No row is current while the grid is empty.
+        If Me.DataGridView2.CurrentRow Is Nothing Then Exit Sub
         Dim NowStrtest As Double = Me.DataGridView2.CurrentRow.Index
     End Sub
 

@@ -582,6 +582,8 @@ Public Class pinyin
     End Sub
 
     Private Sub DataGridView2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView2.Click
+        ' No row is current while the grid is empty.
+        If DataGridView2.CurrentRow Is Nothing Then Exit Sub
         Dim he As Double = DataGridView2.CurrentRow.Index
     End Sub
 

@@ -232,6 +232,22 @@ Public Class PinyinTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AClickOnTheEmptyGridDoesNothing()
+        Dim P As New pinyin
+        Dim E As New English
+        P.Show()
+        E.Show()
+        Try
+            For Each Grid As DataGridView In {P.DataGridView2, E.DataGridView2}
+                GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, {EventArgs.Empty})
+            Next
+        Finally
+            P.Close()
+            E.Close()
+        End Try
+    End Sub
+
     ''' <summary>Opens pinyin with the prefixes, the pattern and the sets chosen on its pickers.</summary>
     Private Function OpenPinyin(ByVal Prefixes As String, ByVal Pattern As String, ByVal ParamArray Sets() As String) As pinyin
         Dim F As New pinyin
