@@ -73,7 +73,7 @@ Public Class pinyin
              "cuo,cun,cui,cuan,cu,cou,cong,ci,chuo,chun,chui,chuang,chuan,chuai,chua,chu,chou,chong,"
         P0 += "chi,cheng,chen,che,chao,chang,chan,chai,cha,ceng,cen,cei,ce,cao,cang,can,cai,ca,duo,dun,dui,duan,du,dou,dong,diu,ding,die,diao,dian,dia,di,deng,dei,"
         P0 += "den,de,dao,dang,dan,dai,da,er,eng,en,ei,e,fu,fou,fo,feng,fen,fei,fang,fan,fa,guo,gun,gui,guang,guan,guai,gua,gu,gou,gong,geng,gen,gei,ge,gao,gang,gan,gai,ga,huo,hun,hui,huang,"
-        P0 += "huan,huai,hua,hu,hou,hong,heng,hen,hei,he,hao,hang,han,hai,ha,jun,jue,juan,ju,jiu,jiong,jing,jin,jie,jiao,jiang,jian,jia,ji,jun,jue,juan,ju,jiu,jiong,jing,jin,jie,jiao,jiang,jian,"
+        P0 += "huan,huai,hua,hu,hou,hong,heng,hen,hei,he,hao,hang,han,hai,ha,jun,jue,juan,ju,jiu,jiong,jing,jin,jie,jiao,jiang,jian,"
         P0 += "jia,ji,kuo,kun,kui,kuang,kuan,kuai,kua,ku,kou,kong,keng,ken,ke,kao,kang,kan,kai,ka,luo,lun,lve,lue,luan,lv,lu,lou,long,liu,ling,lin,lie,"
         P0 += "liao,liang,lian,lia,li,leng,lei,le,lao,lang,lan,lai,la,mu,mou,mo,miu,ming,min,mie,miao,mian,mi,meng,men,mei,me,mao,mang,man,mai,ma,m,nun,"
         P0 += "nuo,nve,nuan,nv,nu,nou,nong,niu,ning,nin,nie,niao,niang,nian,ni,ng,neng,nen,nei,ne,nao,"
@@ -88,11 +88,11 @@ Public Class pinyin
         ' The later lines use ", " separators. The spaces are stripped so no syllable carries one.
         P0 = Replace(P0, " ", "")
         P1 = "a,e,m,o"
-        P2 = "ao,an,ai,bu,bo,bi,ba,cu,ci,ce,ca,du,di,de,da,er,en,ei,fu,fo,fa,gu,ge,ga,hu,he,ha,ju,ji,ju,ji,ku,ke,ka,lv,lu,li,le,la," & _
+        P2 = "ao,an,ai,bu,bo,bi,ba,cu,ci,ce,ca,du,di,de,da,er,en,ei,fu,fo,fa,gu,ge,ga,hu,he,ha,ju,ji,ku,ke,ka,lv,lu,li,le,la," & _
              "mu,mo,mi,me,ma,nv,nu,ni,ng,ne,na,ou,pu,po,pi,pa,qu,qi,ru,ri,re,su,si,se,sa,tu,ti,te,ta,wu,wo,wa,xu,xi,yu,yo,yi,ye,ya,zu,zi,ze,za"
-        P3 = "ang,bin,bie,ben,bei,bao,ban,bai,cuo,cun,cui,cou,chu,chi,che,cha,cen,cei,cao,can,cai,duo,dun,dui,dou,diu,die,dia,dei,den,dao,dan,dai,eng,fou,fen,fei,fan,guo,gun,gui,gua,gou,gen,gei,gao,gan,gai,huo,hun,hui,hua,hou,hen,hei,hao,han,hai,jun,jue,jiu,jin,jie,jia,jun,jue,jiu,jin,jie,jia,kuo,kun,kui,kua,kou,ken,kao,kan,kai,luo,lun,lve,lue,lou,liu,lin,lie,lia,lei,lao,lan,lai,mou,miu,min,mie,men,mei,mao,man,mai,nun,nuo,nve,nou,niu,nin,nie,nen,nei,nao,nan,nai,pou,pin,pie,pen,pei,pao,pan,pai,qun,que,qiu,qin,qie,qia,ruo,run,rui,rou,ren,rao,ran,suo,sun,sui,sou,shu,shi,she,sha,sen,sao,san,sai,tuo,tun,tui,tou,tie,tao,Tan,tai,wen,wei,wan,wai,xun,xue,xiu,xin,xie,xia,yun,yue,you,yin,yao,yan,zuo,zun,zui,zou,zhu,zhi,zhe,zha,zen,zei,zao,zan,zai"
-        P4 = "bing,biao,beng,bang,cuan,cong,chuo,chun,chui,chua,chou,chen,chao,chan,chai,ceng,cang,duan,dong,ding,diao,dian,deng,dang,feng,fang,guan,guai,gong,geng,gang,huan,huai,hong,heng,hang,juan,jing,jiao,jian,juan,jing,jiao,jian,kuan,kuai,kong,keng,kang,luan,long,ling,liao,lian,leng,lang,ming,miao,mian,meng,mang,nuan,nong,ning,niao,nian,neng,nang,ping,piao,pian,peng,pang,quan,qing,qiao,qian,ruan,rong,reng,rang,suan,song,shuo,shun,shui,shua,shou,shen,shei,shao,shan,shai,seng,sang,tuan,tong,ting,tiao,tian,teng,tang,weng,wang,xuan,xing,xiao,xian,yuan,yong,ying,yang,zuan,zong,zhuo,zhun,zhui,zhua,zhou,zhen,zhei,zhao,zhan,zhai,zeng,zang"
-        P5 = "chuan,chuai,chong,cheng,chang,guang,huang,jiong,jiang,jiong,jiang,kuang,liang,niang,qiong,qiang,shuan,shuai,sheng,shang,xiong,xiang,zhuan,zhuai,zhong,zheng,zhang,chuang,shuang,zhuang"
+        P3 = "ang,bin,bie,ben,bei,bao,ban,bai,cuo,cun,cui,cou,chu,chi,che,cha,cen,cei,cao,can,cai,duo,dun,dui,dou,diu,die,dia,dei,den,dao,dan,dai,eng,fou,fen,fei,fan,guo,gun,gui,gua,gou,gen,gei,gao,gan,gai,huo,hun,hui,hua,hou,hen,hei,hao,han,hai,jun,jue,jiu,jin,jie,jia,kuo,kun,kui,kua,kou,ken,kao,kan,kai,luo,lun,lve,lue,lou,liu,lin,lie,lia,lei,lao,lan,lai,mou,miu,min,mie,men,mei,mao,man,mai,nun,nuo,nve,nou,niu,nin,nie,nen,nei,nao,nan,nai,pou,pin,pie,pen,pei,pao,pan,pai,qun,que,qiu,qin,qie,qia,ruo,run,rui,rou,ren,rao,ran,suo,sun,sui,sou,shu,shi,she,sha,sen,sao,san,sai,tuo,tun,tui,tou,tie,tao,Tan,tai,wen,wei,wan,wai,xun,xue,xiu,xin,xie,xia,yun,yue,you,yin,yao,yan,zuo,zun,zui,zou,zhu,zhi,zhe,zha,zen,zei,zao,zan,zai"
+        P4 = "bing,biao,beng,bang,cuan,cong,chuo,chun,chui,chua,chou,chen,chao,chan,chai,ceng,cang,duan,dong,ding,diao,dian,deng,dang,feng,fang,guan,guai,gong,geng,gang,huan,huai,hong,heng,hang,juan,jing,jiao,jian,kuan,kuai,kong,keng,kang,luan,long,ling,liao,lian,leng,lang,ming,miao,mian,meng,mang,nuan,nong,ning,niao,nian,neng,nang,ping,piao,pian,peng,pang,quan,qing,qiao,qian,ruan,rong,reng,rang,suan,song,shuo,shun,shui,shua,shou,shen,shei,shao,shan,shai,seng,sang,tuan,tong,ting,tiao,tian,teng,tang,weng,wang,xuan,xing,xiao,xian,yuan,yong,ying,yang,zuan,zong,zhuo,zhun,zhui,zhua,zhou,zhen,zhei,zhao,zhan,zhai,zeng,zang"
+        P5 = "chuan,chuai,chong,cheng,chang,guang,huang,jiong,jiang,kuang,liang,niang,qiong,qiang,shuan,shuai,sheng,shang,xiong,xiang,zhuan,zhuai,zhong,zheng,zhang,chuang,shuang,zhuang"
     End Sub
     Private Sub OtherSet1_Click(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
@@ -311,6 +311,8 @@ Public Class pinyin
         Dim InputStrChg As String = myDoCmd.ChgStr(InputStr)
         '*******获得合法字符串**************
         If myDoCmd.vilidate(InputStrChg) = False Then
+            ' No name can be made, so the workers have nothing to wait for and end.
+            AllDoNums = 0
             Exit Sub
         Else
             DCArr = Split(InputStrChg, "|")
@@ -389,7 +391,8 @@ Public Class pinyin
         ' throw for that cross-thread access.
         Control.CheckForIllegalCrossThreadCalls = False
         On Error Resume Next
-        While True
+        ' Under Mono On Error Resume Next swallows the abort of Button2, so the loop ends on it.
+        While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
             If DCount >= AllDoNums Then
                 Exit Sub
             End If
@@ -403,17 +406,19 @@ Public Class pinyin
                     DCount -= 1
                     BulidRun = False
                 Else '这里开始执行命令查询列表，减少了域名数的等待时间
-                    BulidRun = False
                     Dim DoName As String = DataGridView2.Rows(mydelloc).Cells(1).Value
+                    ' A blank row is handed back before the claim is released, like the one above.
                     If Trim(DoName) = "" Then
                         DCount -= 1
+                        BulidRun = False
                     Else
+                        BulidRun = False
                         Dim mymuop As DelegateHandler
                         mymuop = New DelegateHandler(AddressOf GridViewCmd1)
                         Me.Invoke(mymuop, CStr(mydelloc))
-                        ' "no" means unregistered. Any other answer is split on "|" into three
-                        ' dates at indices 0, 1 and 2. UPERR, CRERR or EXERR in a slot marks a
-                        ' date that could not be read.
+                        ' "no" means unregistered and "" a failed lookup. Any other answer is split
+                        ' on "|" into three dates at indices 0, 1 and 2. UPERR, CRERR or EXERR in a
+                        ' slot marks a date that could not be read.
                         Dim myDoStr As String = myDoCmd.DoMainIsReg(DoName)
                         Dim myinf As String = "no"
                         Dim myInfArr As Array
@@ -424,6 +429,8 @@ Public Class pinyin
                         Czinfo3 = "未知"
                         If myDoStr = "no" Then
                             myinf = "未被注册"
+                        ElseIf myDoStr = "" Then
+                            myinf = "查询失败"
                         Else
                             myinf = "已被注册"
                             myInfArr = Split(myDoStr, "|")
@@ -575,6 +582,8 @@ Public Class pinyin
     End Sub
 
     Private Sub DataGridView2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView2.Click
+        ' No row is current while the grid is empty.
+        If DataGridView2.CurrentRow Is Nothing Then Exit Sub
         Dim he As Double = DataGridView2.CurrentRow.Index
     End Sub
 
@@ -629,7 +638,12 @@ Public Class pinyin
         ' TIMEFILE().
         Dim TxtPath As String = Application.StartupPath & "\拼音域名查询结果\" & TIMEFILE()
         RemDolist(TxtPath, mystr)
-        MsgBox("文件保存成功，路径为：" & TxtPath)
+        ' Its errors are passed over, so the file itself shows whether it was written.
+        If blnFileExist(TxtPath) Then
+            MsgBox("文件保存成功，路径为：" & TxtPath)
+        Else
+            MsgBox("文件保存失败，路径为：" & TxtPath)
+        End If
     End Sub
     Private Sub RemDolist(ByVal TxtPath As String, ByVal TxtValue As String)
         Dim newstr As String
