@@ -381,7 +381,7 @@ Public Class English
                     If IsZcOka = "no" Then
                         ReAllreg = "未被注册"
                     ElseIf IsZcOka = "" Then
-                        ReAllreg = "查询失败"
+                        ReAllreg = "获取失败"
                     Else
                         ReAllreg = "已被注册"
                         ReArr = Split(IsZcOka, "|")

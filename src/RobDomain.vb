@@ -239,6 +239,9 @@ Public Class RobDomain
             Dim GetDo6 As String = "未知"
             If GetDo1 = "no" Then
                 GetDo2 = "未被注册"
+            ElseIf GetDo1 = "" Then
+                '查询失败，不算已注册
+                GetDo2 = "获取失败"
             Else
                 GetDo2 = "已被注册"
                 Dim DoArry As Array = Split(GetDo1, "|")

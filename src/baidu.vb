@@ -487,7 +487,7 @@ Public Class baidu
             DelArr = AddressOf GridViewCmd1
             Me.Invoke(DelArr, elIdxs)
             Dim DNtmd As New domain
-            ' "no" means unregistered. Any other result is "updated|registered|expiry", where
+            ' "no" means unregistered and "" a failed lookup. Any other result is "updated|registered|expiry", where
             ' UPERR, CRERR or EXERR marks a field that could not be read.
             Dim didgz As String = DNtmd.DoMainIsReg(ThisDomain)
             Dim rZt As String = "no"
@@ -496,6 +496,9 @@ Public Class baidu
             Dim ExpT As String = "未知"
             If didgz = "no" Then
                 rZt = "未被注册"
+            ElseIf didgz = "" Then
+                '查询失败，不算已注册
+                rZt = "获取失败"
             Else
                 rZt = "已被注册"
                 Dim moTh As Array = Split(didgz, "|")

@@ -430,7 +430,7 @@ Public Class pinyin
                         If myDoStr = "no" Then
                             myinf = "未被注册"
                         ElseIf myDoStr = "" Then
-                            myinf = "查询失败"
+                            myinf = "获取失败"
                         Else
                             myinf = "已被注册"
                             myInfArr = Split(myDoStr, "|")

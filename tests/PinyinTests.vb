@@ -182,8 +182,8 @@ Public Class PinyinTests
             Assert.True(WaitFor(Function() Workers(P).All(Function(T) Not T.IsAlive) AndAlso
                                     CStr(E.DataGridView2.Rows(0).Cells(2).Value) = "查询结束", 30))
             Assert.Equal(4, P.DataGridView2.Rows.Count)
-            Assert.All(P.DataGridView2.Rows.Cast(Of DataGridViewRow)(), Sub(R) Assert.Equal("查询失败", CStr(R.Cells(3).Value)))
-            Assert.Equal("查询失败", CStr(E.DataGridView2.Rows(0).Cells(3).Value))
+            Assert.All(P.DataGridView2.Rows.Cast(Of DataGridViewRow)(), Sub(R) Assert.Equal("获取失败", CStr(R.Cells(3).Value)))
+            Assert.Equal("获取失败", CStr(E.DataGridView2.Rows(0).Cells(3).Value))
             Assert.Empty(P.NoDoList.Items.Cast(Of String)().Concat(E.NoDoList.Items.Cast(Of String)()))
         Finally
             Environment.SetEnvironmentVariable("DOASS_WHOIS", Whois)

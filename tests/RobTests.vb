@@ -30,9 +30,10 @@ Public Class RobTests
 
     <Fact>
     Public Sub OpeningListsTheNamesWithTheirWhoisState()
-        Dim Rob As RobDomain = Open(OrderTests.LogIn("rob67list", 0), "163.com", "rob67free.com")
-        Assert.Equal("163.com rob67free.com", Names(Rob))
-        Assert.Equal({"已被注册", "未被注册"}, Rows(Rob).Select(Function(R) CStr(R.Cells(3).Value)).ToArray())
+        ' No whois server is known for .xyz, so its lookup fails.
+        Dim Rob As RobDomain = Open(OrderTests.LogIn("rob67list", 0), "163.com", "rob67free.com", "rob67none.xyz")
+        Assert.Equal("163.com rob67free.com rob67none.xyz", Names(Rob))
+        Assert.Equal({"已被注册", "未被注册", "获取失败"}, Rows(Rob).Select(Function(R) CStr(R.Cells(3).Value)).ToArray())
         Assert.Equal("1997年09月15日", Rows(Rob).First().Cells(4).Value)
         OrderTests.Done(Rob)
     End Sub
