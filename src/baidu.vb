@@ -76,6 +76,7 @@ Public Class baidu
         If dr.Read Then
             MaxBdid = dr(0)
         End If
+        dr.Close()
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         With Me.BaiduSeting1
@@ -306,6 +307,7 @@ Public Class baidu
                 pystr = BdGet.chongzuPY(pystr, "|" & onestr)
                 jpstr = BdGet.chongzuPY(jpstr, "|" & onestr)
             End If
+            dr.Close()
             dr = Nothing
         Next
         ' The For bound is evaluated once, so the loop runs to the length pystr had before any
