@@ -15,13 +15,13 @@ Module Module1
     Public Sub DoDrag(ByVal TheForm As Form)
         If TheForm.WindowState <> FormWindowState.Maximized Then
             ReleaseCapture() '释放捕捉  
-            SendMessage(TheForm.Handle, &HA1, 2, 0) '发送鼠标左键按下的消息.  
+            SendMessage(TheForm.Handle, WM_NCLBUTTONDOWN, 2, 0) '发送鼠标左键按下的消息.  
         End If
     End Sub
 
     Public Sub DoDragC(ByVal TheContrl As Control)
         ReleaseCapture()
-        SendMessage(TheContrl.Handle, &HA1, 2, 0) '发送鼠标左键按下的消息.
+        SendMessage(TheContrl.Handle, WM_NCLBUTTONDOWN, 2, 0) '发送鼠标左键按下的消息.
     End Sub
     '全局变量，请输入你的账户密码
     Public SoftBuy As Boolean = False
@@ -32,14 +32,11 @@ Module Module1
 
     '‘生成时分秒
     Public Function TIMEOD()
-        Dim Didod
-        Didod = Right("00" & Hour(Now), 2) & Right("00" & Minute(Now), 2) & Right("00" & Second(Now), 2)
-        Return Didod
+        Return Right("00" & Hour(Now), 2) & Right("00" & Minute(Now), 2) & Right("00" & Second(Now), 2)
     End Function
     '生成代表文件名
     Public Function TIMEFILE()
-        Dim Didod = Format(Now, "yyyyMMddHHmmssffff").ToString & ".txt"
-        Return Didod
+        Return Format(Now, "yyyyMMddHHmmssffff") & ".txt"
     End Function
 
     '切换窗体
@@ -316,11 +313,11 @@ Module Module1
 
 
                 '界面底部显示状态信息
-                Dim upatepipe As String = "http://portal.example/cilent120501/bootom.asp?userid=" & CUSER & "&password=" & MD5X(CPASS, 32) & "&act=" & TIMEOD()
-                Dim myBotBot As New BotWebbrowser
-                Form.Controls.Add(myBotBot)
-                With myBotBot
-                    ._GetUrl = upatepipe
+                Dim StatusUrl As String = "http://portal.example/cilent120501/bootom.asp?userid=" & CUSER & "&password=" & MD5X(CPASS, 32) & "&act=" & TIMEOD()
+                Dim myStatusBar As New BotWebbrowser
+                Form.Controls.Add(myStatusBar)
+                With myStatusBar
+                    ._GetUrl = StatusUrl
                     .Top = Form.Height - 35
                     .Height = 24
                     .Left = 11
