@@ -8,7 +8,7 @@ Public Class CmdList
     Dim myLeftBtnS As New ArrayList '所有左侧按钮数组
     Dim MyLeftBtn As System.Windows.Forms.Label
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub CmdList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Without this a maximized borderless window would cover the taskbar; the working area
         ' leaves it visible.
         Me.MaximizedBounds = Screen.PrimaryScreen.WorkingArea '设置最大化区域为客户区
@@ -29,7 +29,7 @@ Public Class CmdList
             .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         End With
         '快捷变量定义>
-    End Sub 'Private Sub Form1_Load
+    End Sub 'Private Sub CmdList_Load
 
     Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ShowHideForm(Me, RuleDo)

@@ -6,10 +6,10 @@ Public Class Login
     Private Const SoftBios As Double = 12072701
     Private UpdataTh As System.Threading.Thread
 
-    Private Sub MyBtnList3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseBtn.Click
+    Private Sub CloseBtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CloseBtn.Click
         End
     End Sub
-    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseMove
+    Private Sub Login_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs) Handles MyBase.MouseMove
         If e.Button = MouseButtons.Left Then
             If e.Y < 50 Then DoDrag(Me)
         End If
@@ -59,7 +59,7 @@ Public Class Login
         End If
     End Sub
 
-    Private Sub MyBtnList2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBtnList2.Click
+    Private Sub MyBtnList2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBtnList2.Click
         ShowHideForm(Me, RegUser)
     End Sub
 

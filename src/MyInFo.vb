@@ -6,7 +6,7 @@ Public Class MyInFo
     Private Sub MyInFo_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.WebBrowser1.Navigate(ThisUrl)
     End Sub
-    Private Sub RegUser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MyInFo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim myFormSet As New FormSet()
         myFormSet.myFormSet(Me)
         Me.MaximizedBounds = Screen.PrimaryScreen.WorkingArea
@@ -25,7 +25,7 @@ Public Class MyInFo
         WebBrowser1.Visible = True
         Loading1.Visible = False
     End Sub
-    Private Sub RegUser_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
+    Private Sub MyInFo_ResizeEnd(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ResizeEnd
         Loading1.Left = (Me.Width + 256 - Loading1.Width) / 2
         Loading1.Top = (Me.Height - Loading1.Height) / 2
     End Sub

@@ -25,7 +25,7 @@ Public Class RobDomain
         ThDo.Start()
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub RobDomain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Label3.Text = "提示：实际抢注速度在监控速度10倍左右，主要是为了使用足够的资源进行抢注，故监控速度稍慢。另，并非线程越多抢注效果越好，效果受网速及客户端计算机性能影响。"
         Me.MaximizedBounds = Screen.PrimaryScreen.WorkingArea
         Dim FormSet As New FormSet

@@ -29,7 +29,7 @@ Public Class RuleDo
 
     Public Delegate Sub DelegateHandler(ByVal str As String)
 
-    Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+    Private Sub RuleDo_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         Dim FSet As New FormSet
         FSet.myFormSet(Me)
         With BodyBox

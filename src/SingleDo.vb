@@ -29,7 +29,7 @@ Public Class SingleDo
     Dim SelectDomain As String = ""
     Dim CpList As Array = Split(CPRICE, "|")
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub SingleDo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         '窗体加载
         Me.MaximizedBounds = Screen.PrimaryScreen.WorkingArea
 
