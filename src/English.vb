@@ -22,7 +22,7 @@ Public Class English
     ''' Starts at 1 because it accumulates a product of group sizes.
     ''' </summary>
     Dim AllDoNums As Double = 1
-    Dim BulidRun As Integer = 0
+    Dim BuildRun As Integer = 0
     Dim nowprice As Integer = 0
     Dim xuuprice As Integer = 0
     '委托
@@ -187,7 +187,7 @@ Public Class English
                     End If
                 End If
         End Select
-        BulidRun = False
+        BuildRun = False
         ' This also covers the first run, when BuTh and every MyTh entry are still Nothing and
         ' Abort would raise. It stays in force for the rest of this handler.
         On Error Resume Next
@@ -345,9 +345,9 @@ Public Class English
         ' AllDoNums, or on Button2's abort, which On Error Resume Next swallows under Mono.
         Do While (DCount < AllDoNums) AndAlso (System.Threading.Thread.CurrentThread.ThreadState And System.Threading.ThreadState.AbortRequested) = 0
             System.Windows.Forms.Application.DoEvents()
-            ' BulidRun marks a claim in progress. A worker that finds it set goes straight back to
+            ' BuildRun marks a claim in progress. A worker that finds it set goes straight back to
             ' the loop test without sleeping.
-            If Threading.Interlocked.Exchange(BulidRun, 1) = 1 Then '一次只有一个线程取号
+            If Threading.Interlocked.Exchange(BuildRun, 1) = 1 Then '一次只有一个线程取号
                 GoTo RA
             End If
             DCount = DCount + 1
@@ -355,7 +355,7 @@ Public Class English
             ' The claimed row has not been generated yet, so the claim is handed back and retried.
             If NowDoid < DCount Then
                 DCount = DCount - 1
-                BulidRun = False
+                BuildRun = False
             Else
                 nowdo = DataGridView2.Rows(RegPrintNu).Cells(1).Value
 
@@ -363,9 +363,9 @@ Public Class English
                 ' is released after that.
                 If Trim(nowdo) = "" Then
                     DCount = DCount - 1
-                    BulidRun = False
+                    BuildRun = False
                 Else
-                    BulidRun = False
+                    BuildRun = False
                     Dim DH1 As New DelegateHandler(AddressOf GridViewCmd1) : Me.Invoke(DH1, CStr(RegPrintNu))
                     IsZcOka = myDoCmd.DoMainIsReg(nowdo)
                     Dim ReArr As Array

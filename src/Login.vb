@@ -101,15 +101,15 @@ Public Class Login
             PASSWORD.MyBoxName.Visible = True
         End If
         Me.Text = "超级站用户登录"
-        BulidFord(Application.StartupPath & "\每日下载待删除域名")
-        BulidFord(Application.StartupPath & "\规则查询未注册域名")
-        BulidFord(Application.StartupPath & "\输入查询未注册域名")
-        BulidFord(Application.StartupPath & "\过期捡漏未注册域名")
-        BulidFord(Application.StartupPath & "\域名抢注日志记录")
-        BulidFord(Application.StartupPath & "\单条域名查询结果")
-        BulidFord(Application.StartupPath & "\拼音域名查询结果")
-        BulidFord(Application.StartupPath & "\英语域名查询结果")
-        BulidFord(Application.StartupPath & "\词条域名查询结果")
+        BuildFolder(Application.StartupPath & "\每日下载待删除域名")
+        BuildFolder(Application.StartupPath & "\规则查询未注册域名")
+        BuildFolder(Application.StartupPath & "\输入查询未注册域名")
+        BuildFolder(Application.StartupPath & "\过期捡漏未注册域名")
+        BuildFolder(Application.StartupPath & "\域名抢注日志记录")
+        BuildFolder(Application.StartupPath & "\单条域名查询结果")
+        BuildFolder(Application.StartupPath & "\拼音域名查询结果")
+        BuildFolder(Application.StartupPath & "\英语域名查询结果")
+        BuildFolder(Application.StartupPath & "\词条域名查询结果")
         UpdataTh = New Threading.Thread(AddressOf GetServerBois)
         UpdataTh.Start()
     End Sub
@@ -125,7 +125,7 @@ Public Class Login
         blnDirExist = IO.Directory.Exists(strPath)
     End Function
 
-    Private Sub BulidFord(ByVal strPath As String)
+    Private Sub BuildFolder(ByVal strPath As String)
         If blnDirExist(strPath) Then
             IO.Directory.CreateDirectory(strPath)
         End If

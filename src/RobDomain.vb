@@ -7,7 +7,7 @@ Public Class RobDomain
     Dim ThPv(10) As Threading.Thread         '基本指数查询
     Dim ThPr(10) As Threading.Thread         '收录及反链查询
     Dim ThRob(20) As Threading.Thread        '执行线程
-    Dim ThBulid As Threading.Thread          '获取收录线程
+    Dim ThBuild As Threading.Thread          '获取收录线程
     Dim NowDoid As Integer = 0
     Dim DCount As Integer = 0
     Dim DoList As String = "" '获取任务列表

@@ -17,7 +17,7 @@ Public Class RuleDo
     Dim xuuprice As Integer = 0
     Dim SelectDomain As String = ""
     Dim CpList As Array = Split(CPRICE, "|")
-    Dim BulidRun As Boolean = False '构造是否已经完成开始查询
+    Dim BuildRun As Boolean = False '构造是否已经完成开始查询
     Dim GridRunNum As Integer = 0 '「网格控件是否开始查询中」，，，可以用于数据是否能排序
     ''' <summary>
     ''' This queue is shared between the builder and the worker threads. It holds "#id|name"
@@ -124,12 +124,12 @@ Public Class RuleDo
 
         End If
         ' Building is marked finished for the workers' loop condition.
-        BulidRun = False
+        BuildRun = False
 
     End Sub
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         GridRunNum = 0
-        BulidRun = True
+        BuildRun = True
         ' Sorting is switched off so each row index stays equal to the id the workers use to
         ' address it.
         For i = 0 To DataGridView2.ColumnCount - 0
@@ -172,7 +172,7 @@ Public Class RuleDo
         Dim NowTime As Date = Now()
 
         ' Busy-waits one second so the builder has queued names before the workers start. A worker
-        ' leaves its loop once RunDoList is three characters or shorter and BulidRun is False.
+        ' leaves its loop once RunDoList is three characters or shorter and BuildRun is False.
         Do While Math.Abs(DateDiff(DateInterval.Second, StartTime, NowTime)) < 1
             Application.DoEvents()
             NowTime = Now()
@@ -189,7 +189,7 @@ Public Class RuleDo
         Dim De3 As Integer = 0
         ' Each pass takes the first "#id|name" entry off the front of RunDoList. The InStr search
         ' starts at position 3 to skip the entry's own leading "#".
-        Do While Len(RunDoList) > 3 Or BulidRun = True
+        Do While Len(RunDoList) > 3 Or BuildRun = True
             Application.DoEvents()
             De3 = De3 + 1
             Dim RGL As String = RunDoList & "#"

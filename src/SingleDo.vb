@@ -13,7 +13,7 @@ Public Class SingleDo
     Dim ThPr(0 To 10) As Threading.Thread
 
     '建立线程
-    Dim ThBulid As Threading.Thread
+    Dim ThBuild As Threading.Thread
 
     '查询域名信息
     Dim NowDoid As Integer = 0
@@ -76,7 +76,7 @@ Public Class SingleDo
         End If
         '再查一次时先停下上一次的线程，再清掉上一次的行和域名
         On Error Resume Next
-        ThBulid.Abort()
+        ThBuild.Abort()
         For LI As Integer = 0 To 10
             MyTh(LI).Abort()
             ThPv(LI).Abort()
@@ -89,12 +89,12 @@ Public Class SingleDo
             DataGridView2.Rows.Add(WcountL - 1)
         End If
         '开放线程
-        ThBulid = New Threading.Thread(New ThreadStart(AddressOf Tbulid))
-        ThBulid.Start()
+        ThBuild = New Threading.Thread(New ThreadStart(AddressOf Tbuild))
+        ThBuild.Start()
 
     End Sub
 
-    Private Sub Tbulid()
+    Private Sub Tbuild()
         Dim LI As Integer
         LI = 0
         '建立线程

@@ -7,11 +7,11 @@ Public Class pInput
     ''' stay in step with this bound.
     ''' </summary>
     Dim MyTh(10) As System.Threading.Thread
-    Dim BulidTh As System.Threading.Thread
+    Dim BuildTh As System.Threading.Thread
     Dim GetStrTh As System.Threading.Thread
     ''' <summary>
-    ''' NowDoid counts rows BulidDo has added, DCount counts rows the workers have claimed, and
-    ''' AllDoNums is the keyword-by-ending total that BulidDo sets.
+    ''' NowDoid counts rows BuildDo has added, DCount counts rows the workers have claimed, and
+    ''' AllDoNums is the keyword-by-ending total that BuildDo sets.
     ''' </summary>
     Dim NowDoid As Integer = 0
     Dim DCount As Integer = 0
@@ -20,7 +20,7 @@ Public Class pInput
     Dim StrRight As String = ""
     Dim GetDoStr As String = ""
     Dim NewGetStr As String = ""
-    Dim BulidRun As Integer = 0
+    Dim BuildRun As Integer = 0
     Dim GetstrRun As Boolean = False
     Dim nowprice As Integer = 0
     Dim xuuprice As Integer = 0
@@ -68,15 +68,15 @@ Public Class pInput
         MoreDos1.Left = RunBox.Width - 220
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' On the first run BulidTh and MyTh hold Nothing, so Abort throws; Resume Next lets the
-        ' handler go on. BulidRun is reset after the aborts so a worker stopped while holding the
+        ' On the first run BuildTh and MyTh hold Nothing, so Abort throws; Resume Next lets the
+        ' handler go on. BuildRun is reset after the aborts so a worker stopped while holding the
         ' flag cannot block the new run.
         On Error Resume Next
-        BulidTh.Abort()
+        BuildTh.Abort()
         For D2 As Integer = 0 To 10
             MyTh(D2).Abort()
         Next
-        BulidRun = False
+        BuildRun = False
         NowDoid = 0
         DCount = 0
         DataGridView2.Rows.Clear()
@@ -84,9 +84,9 @@ Public Class pInput
         StrRight = MoreDos1.MySelDoList
         StrLeft = ThisReplaceStr(StrLeft)
         StrRight = ThisReplaceStr(StrRight)
-        BulidTh = New System.Threading.Thread(AddressOf BulidDo)
-        BulidTh.Start()
-        ' Messages are pumped for two seconds so BulidDo's Invoke calls can add rows before the
+        BuildTh = New System.Threading.Thread(AddressOf BuildDo)
+        BuildTh.Start()
+        ' Messages are pumped for two seconds so BuildDo's Invoke calls can add rows before the
         ' workers start. A plain wait would hold the UI thread and stall those calls.
         Dim stime As Date = Now
         Dim etime As Date = Now
@@ -151,7 +151,7 @@ Public Class pInput
     ''' Builds every keyword and ending pair; 5 keywords and 1 ending give AllDoNums = 5. Endings
     ''' keep their dot, so "missu" and ".com" make "missu.com".
     ''' </summary>
-    Private Sub BulidDo()
+    Private Sub BuildDo()
         Dim DoStr_L As Array = Split(StrLeft, ",")
         Dim DoStr_R As Array = Split(StrRight, ",")
         Dim DoStr_L_U As Double = UBound(DoStr_L)
@@ -172,7 +172,7 @@ Public Class pInput
         Next
     End Sub
     ''' <summary>
-    ''' Worker loop. BulidRun serves as a flag while a row number is claimed; if that row is not
+    ''' Worker loop. BuildRun serves as a flag while a row number is claimed; if that row is not
     ''' built yet, the claim is given back and retried.
     ''' </summary>
     Private Sub TsoDomain()
@@ -180,17 +180,17 @@ Public Class pInput
         On Error Resume Next
         While DCount < AllDoNums
             Application.DoEvents()
-            If Threading.Interlocked.Exchange(BulidRun, 1) = 1 Then '一次只有一个线程取号
+            If Threading.Interlocked.Exchange(BuildRun, 1) = 1 Then '一次只有一个线程取号
                 Continue While
             Else
                 DCount = DCount + 1
                 Dim NumDo As Double = DCount - 1
                 If NowDoid >= DCount = False Then
                     DCount = DCount - 1
-                    BulidRun = False
+                    BuildRun = False
                     Continue While
                 Else
-                    BulidRun = False
+                    BuildRun = False
                     '行在界面线程上读
                     Dim SingDo As String = Me.Invoke(New Func(Of String, Object)(AddressOf GetDomain), CStr(NumDo))
                     ' A row with a blank name is passed over instead of being looked up.

@@ -20,7 +20,7 @@ Public Class pinyin
     Dim Whoislist As String = myDoCmd.WhoisTable
     Dim WhoisArr As Array = Split(Whoislist, "|")
     '下面是线程的初始化
-    Dim MyTh(10) As Thread, BuTh As Thread, NowDoid As Integer = 0, DCount As Integer = 0, InputStr As String, AllDoNums As Double = 1, BulidRun As Integer = 0
+    Dim MyTh(10) As Thread, BuTh As Thread, NowDoid As Integer = 0, DCount As Integer = 0, InputStr As String, AllDoNums As Double = 1, BuildRun As Integer = 0
     '下面是数据中心的获得方式
     Delegate Sub DelegateHandler(ByVal str As String)
     '下面是当前的价格情况
@@ -236,7 +236,7 @@ Public Class pinyin
                     nextstr = ReplacePstr(PinSelSel1)
             End Select
         End If
-        BulidRun = False
+        BuildRun = False
         ' On the first run BuTh and the MyTh entries hold Nothing, and On Error Resume Next lets
         ' these Abort calls fall through. It stays in effect for the rest of this handler.
         On Error Resume Next
@@ -397,22 +397,22 @@ Public Class pinyin
                 Exit Sub
             End If
             Application.DoEvents()
-            If Interlocked.Exchange(BulidRun, 1) = 0 Then '一次只有一个线程取号
+            If Interlocked.Exchange(BuildRun, 1) = 0 Then '一次只有一个线程取号
                 DCount += 1
                 Dim mydelloc As Double = DCount - 1
                 ' DCount has passed the rows AllRun has built so far, so the claim is handed back
                 ' and the loop tries again.
                 If NowDoid < DCount Then  '如果越界了跳过去
                     DCount -= 1
-                    BulidRun = False
+                    BuildRun = False
                 Else '这里开始执行命令查询列表，减少了域名数的等待时间
                     Dim DoName As String = DataGridView2.Rows(mydelloc).Cells(1).Value
                     ' A blank row is handed back before the claim is released, like the one above.
                     If Trim(DoName) = "" Then
                         DCount -= 1
-                        BulidRun = False
+                        BuildRun = False
                     Else
-                        BulidRun = False
+                        BuildRun = False
                         Dim mymuop As DelegateHandler
                         mymuop = New DelegateHandler(AddressOf GridViewCmd1)
                         Me.Invoke(mymuop, CStr(mydelloc))

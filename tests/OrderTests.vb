@@ -20,7 +20,7 @@ Public Class OrderTests
     ''' <summary>Waits until the window's workers have ended, then closes it.</summary>
     Friend Shared Sub Done(ByVal Screen As Form)
         Dim Workers As New List(Of Threading.Thread)
-        For Each Name As String In {"ThBulid", "ThDo", "MyTh", "ThPv", "ThPr"}
+        For Each Name As String In {"ThBuild", "ThDo", "MyTh", "ThPv", "ThPr"}
             Dim Field As FieldInfo = Screen.GetType().GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance)
             Dim Value As Object = If(Field Is Nothing, Nothing, Field.GetValue(Screen))
             If TypeOf Value Is Threading.Thread Then Workers.Add(Value)
