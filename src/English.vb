@@ -136,7 +136,7 @@ Public Class English
             While ADOReader.Read
                 CCount += 1
                 DoName = ADOReader.Item(0).ToString()
-                If GetDoOtr.vilidate(DoName) = False Then
+                If GetDoOtr.HasBadChar(DoName) = False Then
                     myEE(labelIndex) = myEE(labelIndex) & "," & DoName
                 End If
             End While
@@ -264,7 +264,7 @@ Public Class English
         Dim ALLNum As Integer = 0
         Dim ALLNuml As Array
         Dim FnStr As String = myDoCmd.ChgStr(InputStr)
-        If myDoCmd.vilidate(FnStr) = True Then
+        If myDoCmd.validate(FnStr) = True Then
             ALLNuml = Split(FnStr, "|")
             ALLNum = UBound(ALLNuml)
             ' Each group can hold at most 2500 entries. The empty cell after a group's last entry

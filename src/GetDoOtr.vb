@@ -26,7 +26,7 @@ Module GetDoOtr
     End Function
 
     '单词含有域名不能用的字符时为True
-    Public Function vilidate(ByVal Word As String) As Boolean
+    Public Function HasBadChar(ByVal Word As String) As Boolean
         Return Not Text.RegularExpressions.Regex.IsMatch(Word, "^[A-Za-z0-9]+(-[A-Za-z0-9]+)*$")
     End Function
 

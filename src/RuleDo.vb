@@ -54,7 +54,7 @@ Public Class RuleDo
         Dim INDoCount As Integer = 0
         Dim INPartArr As Array
         Dim ChgStr As String = myDoCmd.ChgStr(InputStr)
-        If myDoCmd.vilidate(ChgStr) = True Then
+        If myDoCmd.validate(ChgStr) = True Then
             INPartArr = Split(ChgStr, "|")
             '[163,baidu,sina][数字]
             INDoCount = UBound(INPartArr)

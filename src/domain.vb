@@ -93,7 +93,7 @@ Public Class domain
     ''' <summary>
     ''' ChgStr 的结果能否生成域名：至少两组，只有字母、数字、- 和 .，最后一组全是 .后缀。
     ''' </summary>
-    Public Function vilidate(ByVal RuleText As String) As Boolean
+    Public Function validate(ByVal RuleText As String) As Boolean
         Dim Groups As String() = Split(RuleText, "|")
         If UBound(Groups) < 1 Then Return False
         For Each Group As String In Groups

@@ -310,7 +310,7 @@ Public Class pinyin
         Dim DCArr As Array
         Dim InputStrChg As String = myDoCmd.ChgStr(InputStr)
         '*******获得合法字符串**************
-        If myDoCmd.vilidate(InputStrChg) = False Then
+        If myDoCmd.validate(InputStrChg) = False Then
             ' No name can be made, so the workers have nothing to wait for and end.
             AllDoNums = 0
             Exit Sub

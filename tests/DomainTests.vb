@@ -199,11 +199,11 @@ Public Class DomainTests
         Assert.Equal("i,u,cn|ao,an|.com", Rules.ChgStr("i,u,cn,|ao,an,|.com,"))
         Assert.Equal("i|cat,dog|.com", Rules.ChgStr("i,|,cat,dog|.com,"))
         For Each Good In {"163,baidu|0,1,2|.com,.cn", "i|cat,dog|.com", "my-name|.com.cn"}
-            Assert.True(Rules.vilidate(Good), Good)
+            Assert.True(Rules.validate(Good), Good)
         Next
         ' No suffix chosen, a character no name may hold, a last group of no suffixes, nothing.
         For Each Bad In {"[163,baidu][数字]][", "[163,百度][.com,", "[163][com,net", "[a b!][.com", ""}
-            Assert.False(Rules.vilidate(Rules.ChgStr(Bad)), Bad)
+            Assert.False(Rules.validate(Rules.ChgStr(Bad)), Bad)
         Next
     End Sub
 

@@ -43,10 +43,10 @@ Public Class SeoTests
 
     <Fact>
     Public Sub WordsThatCannotStandInADomainNameAreMarked()
-        Assert.False(GetDoOtr.vilidate("apple"))
-        Assert.False(GetDoOtr.vilidate("t-shirt"))
-        Assert.True(GetDoOtr.vilidate("o'clock"))
-        Assert.True(GetDoOtr.vilidate("ice cream"))
-        Assert.True(GetDoOtr.vilidate("-up"))
+        Assert.False(GetDoOtr.HasBadChar("apple"))
+        Assert.False(GetDoOtr.HasBadChar("t-shirt"))
+        Assert.True(GetDoOtr.HasBadChar("o'clock"))
+        Assert.True(GetDoOtr.HasBadChar("ice cream"))
+        Assert.True(GetDoOtr.HasBadChar("-up"))
     End Sub
 End Class
