@@ -36,7 +36,6 @@ Public Class CmdList
     End Sub
 
     Private Sub WebBrowser1_Navigating(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserNavigatingEventArgs)
-       Dim url As String = e.Url.AbsoluteUri.ToString()
 
     End Sub
 

@@ -317,7 +317,7 @@ Public Class English
                     ' NowDoid counts the names in the grid, and workers only claim rows below it.
                     ' It is raised once the row is added, so no worker claims a missing row.
                     Dim test As Integer = NowDoid
-                    Dim str As String = CStr(test) & "|" & NowStr : Dim DH3 As New DelegateHandler(AddressOf GridViewCmd3) : Me.Invoke(DH3, str)
+                    Dim str As String = test & "|" & NowStr : Dim DH3 As New DelegateHandler(AddressOf GridViewCmd3) : Me.Invoke(DH3, str)
                     NowDoid = NowDoid + 1
                 End If
                 System.Threading.Thread.Sleep(10)
@@ -390,7 +390,7 @@ Public Class English
                             BeginTime = ReArr(1)
                             If BeginTime <> "CRERR" Then
                                 xTime = BeginTime
-                                BeginTime = Format(xTime, "yyyy年MM月dd日").ToString()
+                                BeginTime = Format(xTime, "yyyy年MM月dd日")
                             Else
                                 BeginTime = "获取失败"
                             End If
@@ -398,7 +398,7 @@ Public Class English
                             ExpireTime = ReArr(0)
                             If ExpireTime <> "UPERR" Then
                                 xTime = ExpireTime
-                                ExpireTime = Format(xTime, "yyyy年MM月dd日").ToString()
+                                ExpireTime = Format(xTime, "yyyy年MM月dd日")
                             Else
                                 ExpireTime = "获取失败"
                             End If
@@ -406,7 +406,7 @@ Public Class English
                             RegTimes = ReArr(2)
                             If RegTimes <> "EXERR" Then
                                 xTime = RegTimes
-                                RegTimes = Format(xTime, "yyyy年MM月dd日").ToString()
+                                RegTimes = Format(xTime, "yyyy年MM月dd日")
                             Else
                                 RegTimes = "获取失败"
                             End If
@@ -448,16 +448,16 @@ RA:
         NowExp = NowStr(3)
         NowRe = NowStr(4)
         NowAlt = NowStr(5)
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(2).Value = "查询结束"
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(3).Value = NowDo
+        Me.DataGridView2.Rows(NowNum).Cells(2).Value = "查询结束"
+        Me.DataGridView2.Rows(NowNum).Cells(3).Value = NowDo
         If NowDo = "未被注册" Then
-            Me.DataGridView2.Rows(CDbl(NowNum)).Cells(3).Style.ForeColor = Color.Blue
+            Me.DataGridView2.Rows(NowNum).Cells(3).Style.ForeColor = Color.Blue
             Me.NoDoList.Items.Add(NowAlt)
         End If
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(4).Value = NowBeg
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(5).Value = NowExp
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(6).Value = NowRe
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(7).Value = "未知"
+        Me.DataGridView2.Rows(NowNum).Cells(4).Value = NowBeg
+        Me.DataGridView2.Rows(NowNum).Cells(5).Value = NowExp
+        Me.DataGridView2.Rows(NowNum).Cells(6).Value = NowRe
+        Me.DataGridView2.Rows(NowNum).Cells(7).Value = "未知"
     End Sub
     ''' <summary>
     ''' Rows arrive in index order, one at a time, so a row is added only when the index reaches the
@@ -472,14 +472,14 @@ RA:
         If NowNum >= Me.DataGridView2.Rows.Count Then
             Me.DataGridView2.Rows.Add()
         End If
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(0).Value = NowNum + 1
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(1).Value = NowDo
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(2).Value = "等待查询"
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(3).Value = "未知"
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(4).Value = "未知"
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(5).Value = "未知"
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(6).Value = "未知"
-        Me.DataGridView2.Rows(CDbl(NowNum)).Cells(7).Value = "未知"
+        Me.DataGridView2.Rows(NowNum).Cells(0).Value = NowNum + 1
+        Me.DataGridView2.Rows(NowNum).Cells(1).Value = NowDo
+        Me.DataGridView2.Rows(NowNum).Cells(2).Value = "等待查询"
+        Me.DataGridView2.Rows(NowNum).Cells(3).Value = "未知"
+        Me.DataGridView2.Rows(NowNum).Cells(4).Value = "未知"
+        Me.DataGridView2.Rows(NowNum).Cells(5).Value = "未知"
+        Me.DataGridView2.Rows(NowNum).Cells(6).Value = "未知"
+        Me.DataGridView2.Rows(NowNum).Cells(7).Value = "未知"
     End Sub
 
     Private Sub NoRegDoBox1_MouseDown(ByVal sender As Object, ByVal e As Windows.Forms.MouseEventArgs) Handles NoRegDoBox1.MouseDown
@@ -526,8 +526,8 @@ RA:
             If nowprice <= 0 Then
                 MsgBox("该域名不再本软件可注册范围内，请返回")
             ElseIf nowprice > 30 Then
-                Me.NoRegDoBox1._DomainInfo = "注册" & selectDo & "，单价：" & CStr(nowprice) & "元"
-                Me.NoRegDoBox1._DomainPrice = "总价：" & CStr(nowprice) & "元"
+                Me.NoRegDoBox1._DomainInfo = "注册" & selectDo & "，单价：" & nowprice & "元"
+                Me.NoRegDoBox1._DomainPrice = "总价：" & nowprice & "元"
 
                 Me.NoRegDoBox1._NewPrice = Me.nowprice
                 Me.NoRegDoBox1._RePrice = Me.xuuprice
@@ -540,9 +540,6 @@ RA:
     End Sub
 
     Private Sub DataGridView2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView2.Click
-        ' No row is current while the grid is empty.
-        If Me.DataGridView2.CurrentRow Is Nothing Then Exit Sub
-        Dim NowStrtest As Double = Me.DataGridView2.CurrentRow.Index
     End Sub
 
     Private Sub NoDoList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoDoList.SelectedIndexChanged
@@ -565,8 +562,8 @@ RA:
             Exit Sub
         ElseIf nowprice > 30 Then
 
-            Me.NoRegDoBox1._DomainInfo = "注册" & selectDo & "，单价：" & CStr(nowprice) & "元"
-            Me.NoRegDoBox1._DomainPrice = "总价：" & CStr(nowprice) & "元"
+            Me.NoRegDoBox1._DomainInfo = "注册" & selectDo & "，单价：" & nowprice & "元"
+            Me.NoRegDoBox1._DomainPrice = "总价：" & nowprice & "元"
 
             Me.NoRegDoBox1._NewPrice = Me.nowprice
             Me.NoRegDoBox1._RePrice = Me.xuuprice
@@ -612,8 +609,7 @@ RA:
             sw.WriteLine("")
             sw.Close()
         End If
-        Dim sReturn As String
-        sReturn = writetext(TxtPath, 2, TxtValue)
+        writetext(TxtPath, 2, TxtValue)
     End Sub
 
     ''' <summary>

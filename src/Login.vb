@@ -155,9 +155,9 @@ Public Class Login
             PAssFileList.Close()
         End If
         If stati = 1 Then
-            Dim PassEsw As String = writetext(PassPath, 2, CPASS)
+            writetext(PassPath, 2, CPASS)
         Else
-            Dim PassEsw As String = writetext(PassPath, 2, "")
+            writetext(PassPath, 2, "")
         End If
     End Sub
     Private Function GetPass()

@@ -33,9 +33,7 @@ Public Class MyInFo
     Private Sub WebBrowser1_ProgressChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.WebBrowserProgressChangedEventArgs) Handles WebBrowser1.ProgressChanged
         Loading1.Visible = True
         If e.CurrentProgress > 0 And e.MaximumProgress > 0 Then
-            Dim MaximumP As Integer = e.MaximumProgress
-            Dim CurrentP As Integer = e.CurrentProgress
-            Loading1._LoadInfo = "正在加载中，已完成" & CInt((CurrentP * 100) / MaximumP) & "%， 请等待"
+            Loading1._LoadInfo = "正在加载中，已完成" & CInt(e.CurrentProgress * 100 / e.MaximumProgress) & "%， 请等待"
         ElseIf WebBrowser1.ReadyState = WebBrowserReadyState.Complete Then
             WebBrowser1.Visible = True
             Loading1.Visible = False

@@ -67,9 +67,7 @@ Public Class RegUser
         ' At the end progress can be 0 or -1, so the else branch reveals the page. Example: 512 of
         ' 2048 shows 25%.
         If e.CurrentProgress > 0 And e.MaximumProgress > 0 Then
-            Dim total As Integer = Convert.ToInt32(e.MaximumProgress)
-            Dim current As Integer = Convert.ToInt32(e.CurrentProgress)
-            Loading1._LoadInfo = "正在加载中，已完成" & CInt(current * 100 / total) & "%， 请等待"
+            Loading1._LoadInfo = "正在加载中，已完成" & CInt(e.CurrentProgress * 100 / e.MaximumProgress) & "%， 请等待"
         Else
 
             If (WebBrowser1.ReadyState = WebBrowserReadyState.Complete) Then

@@ -130,27 +130,27 @@ Public Class RobDomain
         Select Case DoCol
             Case 7
                 If MsgBox("是否打开网页查看该域名百度指数", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim Testpr1 As Process = Process.Start("http://www.aizhan.com/baidu/www." & DoDomain & "/")
+                    Process.Start("http://www.aizhan.com/baidu/www." & DoDomain & "/")
                 End If
             Case 8
                 If MsgBox("是否打开网页查看该域名谷歌权重", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim Testpr1 As Process = Process.Start("http://pr.aizhan.com/?url=www." & DoDomain)
+                    Process.Start("http://pr.aizhan.com/?url=www." & DoDomain)
                 End If
             Case 9
                 If MsgBox("是否打开网页查看该域名百度收录", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim Testpr2 As Process = Process.Start("http://www.baidu.com/s?wd=" & DoDomain)
+                    Process.Start("http://www.baidu.com/s?wd=" & DoDomain)
                 End If
             Case 10
                 If MsgBox("是否打开网页查看该域名百度反链", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim Testpr3 As Process = Process.Start("http://www.baidu.com/s?wd=domain%3A" & DoDomain)
+                    Process.Start("http://www.baidu.com/s?wd=domain%3A" & DoDomain)
                 End If
             Case 11
                 If MsgBox("是否打开网页查看该域名谷歌收录", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim Testpr4 As Process = Process.Start("http://www.google.com.hk/search?client=aff-cs-360chromium&ie=UTF-8&q=site%3A" & DoDomain)
+                    Process.Start("http://www.google.com.hk/search?client=aff-cs-360chromium&ie=UTF-8&q=site%3A" & DoDomain)
                 End If
             Case 12
                 If MsgBox("是否打开网页查看该域名备案信息", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim Testpr5 As Process = Process.Start("http://www.icpchaxun.com/piliang.aspx?domains=" & DoDomain)
+                    Process.Start("http://www.icpchaxun.com/piliang.aspx?domains=" & DoDomain)
                 End If
             Case 14
                 If MsgBox("是否确认删除该域名", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
@@ -249,21 +249,21 @@ Public Class RobDomain
                     GetDo3 = DoArry(1)
                     If GetDo3 <> "CRERR" Then
                         Dim aTime As Date = GetDo3
-                        GetDo3 = Format(aTime, "yyyy年MM月dd日").ToString
+                        GetDo3 = Format(aTime, "yyyy年MM月dd日")
                     Else
                         GetDo3 = "获取失败"
                     End If
                     GetDo5 = DoArry(0)
                     If GetDo5 <> "UPERR" Then
                         Dim aTime As Date = GetDo5
-                        GetDo5 = Format(aTime, "yyyy年MM月dd日").ToString
+                        GetDo5 = Format(aTime, "yyyy年MM月dd日")
                     Else
                         GetDo5 = "获取失败"
                     End If
                     GetDo6 = DoArry(2)
                     If GetDo6 <> "EXERR" Then
                         Dim aTime As Date = GetDo6
-                        GetDo6 = Format(aTime, "yyyy年MM月dd日").ToString
+                        GetDo6 = Format(aTime, "yyyy年MM月dd日")
                     Else
                         GetDo6 = "获取失败"
                     End If
@@ -403,7 +403,6 @@ Public Class RobDomain
         Dim GetDo3 As String = mDnall(2)
         Dim GetDo5 As String = mDnall(3)
         Dim GetDo6 As String = mDnall(4)
-        Dim GetDo7 As String = mDnall(5)
         DataGridView2.Rows(DoRowid).Cells(7).Value = GetDo6
         DataGridView2.Rows(DoRowid).Cells(9).Value = GetDo2
         DataGridView2.Rows(DoRowid).Cells(10).Value = GetDo3

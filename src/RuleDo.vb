@@ -186,12 +186,10 @@ Public Class RuleDo
         On Error Resume Next
         Dim Del As DelegateHandler
         Dim Del2 As DelegateHandler
-        Dim De3 As Integer = 0
         ' Each pass takes the first "#id|name" entry off the front of RunDoList. The InStr search
         ' starts at position 3 to skip the entry's own leading "#".
         Do While Len(RunDoList) > 3 Or BuildRun = True
             Application.DoEvents()
-            De3 = De3 + 1
             Dim RGL As String = RunDoList & "#"
             If Len(RGL) >= 3 Then
 
@@ -246,21 +244,21 @@ Public Class RuleDo
                                 regt = pPubQRtn(1)
                                 If regt <> "CRERR" Then
                                     Dim regt1 As Date = regt
-                                    regt = Format(regt1, "yyyy年MM月dd日").ToString
+                                    regt = Format(regt1, "yyyy年MM月dd日")
                                 Else
                                     regt = "获取失败"
                                 End If
                                 uprt = pPubQRtn(0)
                                 If uprt <> "UPERR" Then
                                     Dim uprt1 As Date = uprt
-                                    uprt = Format(uprt1, "yyyy年MM月dd日").ToString
+                                    uprt = Format(uprt1, "yyyy年MM月dd日")
                                 Else
                                     uprt = "获取失败"
                                 End If
                                 odut = pPubQRtn(2)
                                 If odut <> "EXERR" Then
                                     Dim odut1 As Date = odut
-                                    odut = Format(odut1, "yyyy年MM月dd日").ToString
+                                    odut = Format(odut1, "yyyy年MM月dd日")
                                 Else
                                     odut = "获取失败"
                                 End If
@@ -344,10 +342,7 @@ Public Class RuleDo
         DataGridView2.Rows(t1).Cells(6).Value = "未知"
     End Sub
     Private Function GetDomain(ByVal Dpara As String)
-        Dim t1 As Double
-        t1 = Dpara
-        Dim RTN As Object = DataGridView2.Rows(t1).Cells(1).Value
-        Return (RTN)
+        Return DataGridView2.Rows(Dpara).Cells(1).Value
     End Function
 
 
@@ -469,7 +464,7 @@ Public Class RuleDo
             sw.WriteLine("")
             sw.Close()
         End If
-        Dim TwoTXT As String = writetext(TxtPath, 2, TxtValue)
+        writetext(TxtPath, 2, TxtValue)
 
     End Sub
     ''' <summary>

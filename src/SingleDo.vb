@@ -160,8 +160,6 @@ Public Class SingleDo
     End Sub
 
     Private Sub TsoDomain()
-        Dim LI As Integer
-        LI = 0
         '循环执行查询
         Dim MyDoList As Array
         MyDoList = Split(DoList, "|")
@@ -201,7 +199,7 @@ Public Class SingleDo
                     If CrTime <> "CRERR" Then
                         Dim CrTime0 As Date
                         CrTime0 = CrTime
-                        CrTime = Format(CrTime0, "yyyy年MM月dd日").ToString
+                        CrTime = Format(CrTime0, "yyyy年MM月dd日")
                     Else
                         CrTime = "获取失败"
                     End If
@@ -209,7 +207,7 @@ Public Class SingleDo
                     If UpTime <> "UPERR" Then
                         Dim UpTime0 As Date
                         UpTime0 = UpTime
-                        UpTime = Format(UpTime0, "yyyy年MM月dd日").ToString
+                        UpTime = Format(UpTime0, "yyyy年MM月dd日")
                     Else
                         UpTime = "获取失败"
                     End If
@@ -219,7 +217,7 @@ Public Class SingleDo
                     If ExTime <> "EXERR" Then
                         Dim ExTime0 As Date
                         ExTime0 = ExTime
-                        ExTime = Format(ExTime0, "yyyy年MM月dd日").ToString
+                        ExTime = Format(ExTime0, "yyyy年MM月dd日")
 
                     Else
                         ExTime = "获取失败"
@@ -247,7 +245,6 @@ Public Class SingleDo
         '预处理显示域名
         Dim GmAll As Array
         GmAll = Split(Dnall, "|")
-        Dim Gml As Double = GmAll(0)
         Dim GmRow As Double = GmAll(1)
         Dim GmDn As String = GmAll(2)
         DataGridView2.Rows(GmRow).Cells(0).Value = GmRow + 1
@@ -300,8 +297,6 @@ Public Class SingleDo
 
             End While
         Catch MyE As Exception
-            MyE = Nothing
-            Exit Sub
         End Try
     End Sub
 
@@ -328,8 +323,6 @@ Public Class SingleDo
 
             End While
         Catch MyE As Exception
-            MyE = Nothing
-            Exit Sub
         End Try
     End Sub
 
@@ -344,7 +337,6 @@ Public Class SingleDo
         Dim GmBd As String = GmAll(2)
         Dim GmBdls As String = GmAll(3)
         Dim GmBdAr As String = GmAll(4)
-        Dim GmGmls As String = GmAll(5)
         DataGridView2.Rows(Gml).Cells(7).Value = GmBdAr
         DataGridView2.Rows(Gml).Cells(9).Value = GmMain
         DataGridView2.Rows(Gml).Cells(10).Value = GmBd
@@ -416,43 +408,37 @@ Public Class SingleDo
 
             Case 9
                 If MsgBox("是否打开网页查看该域名百度指数", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim MYPuRE As System.Diagnostics.Process = _
-System.Diagnostics.Process.Start("http://www.aizhan.com/baidu/www." & ThisDo & "/")
+                    System.Diagnostics.Process.Start("http://www.aizhan.com/baidu/www." & ThisDo & "/")
                     Exit Sub
                 End If
 
             Case 10
                 If MsgBox("是否打开网页查看该域名谷歌权重", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim MYPuRE As System.Diagnostics.Process = _
-System.Diagnostics.Process.Start("http://pr.aizhan.com/?url=www." & ThisDo)
+                    System.Diagnostics.Process.Start("http://pr.aizhan.com/?url=www." & ThisDo)
                     Exit Sub
                 End If
 
             Case 11
                 If MsgBox("是否打开网页查看该域名百度收录", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim MYPuRE As System.Diagnostics.Process = _
-System.Diagnostics.Process.Start("http://www.baidu.com/s?wd=" & ThisDo)
+                    System.Diagnostics.Process.Start("http://www.baidu.com/s?wd=" & ThisDo)
                     Exit Sub
                 End If
 
             Case 12
                 If MsgBox("是否打开网页查看该域名百度反链", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim MYPuRE As System.Diagnostics.Process = _
-System.Diagnostics.Process.Start("http://www.baidu.com/s?wd=domain%3A" & ThisDo)
+                    System.Diagnostics.Process.Start("http://www.baidu.com/s?wd=domain%3A" & ThisDo)
                     Exit Sub
                 End If
 
             Case 13
                 If MsgBox("是否打开网页查看该域名谷歌收录", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim MYPuRE As System.Diagnostics.Process = _
-System.Diagnostics.Process.Start("http://www.google.com.hk/search?client=aff-cs-360chromium&ie=UTF-8&q=site%3A" & ThisDo)
+                    System.Diagnostics.Process.Start("http://www.google.com.hk/search?client=aff-cs-360chromium&ie=UTF-8&q=site%3A" & ThisDo)
                     Exit Sub
                 End If
 
             Case 14
                 If MsgBox("是否打开网页查看该域名备案信息", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
-                    Dim MYPuRE As System.Diagnostics.Process = _
-System.Diagnostics.Process.Start("http://www.icpchaxun.com/piliang.aspx?domains=" & ThisDo)
+                    System.Diagnostics.Process.Start("http://www.icpchaxun.com/piliang.aspx?domains=" & ThisDo)
                     Exit Sub
                 End If
             Case 15

@@ -1,7 +1,6 @@
 Imports System.Net
 Imports System.ComponentModel
 Public Class UpData
-    Dim m_lngDocSize As Double
     Dim FileName As String = "域名助理.exe.manifest"
     Dim strURL As String
     Dim DiskPath As String
@@ -41,9 +40,6 @@ Public Class UpData
         End If
     End Sub
     Private Sub myWebclient_DownloadProgressChanged(ByVal sender As Object, ByVal e As System.Net.DownloadProgressChangedEventArgs) Handles myWebclient.DownloadProgressChanged
-        Dim lngTotalBytes As Double
-        lngTotalBytes = e.TotalBytesToReceive
-        m_lngDocSize = e.BytesReceived
         Dim iPercentage As Integer = e.ProgressPercentage
         Label1.Text = "正在下载中，已经完成" & iPercentage & "%"
         ProgressBar1.Value = iPercentage

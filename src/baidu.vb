@@ -508,21 +508,21 @@ Public Class baidu
                     RTime = moTh(1)
                     If RTime <> "CRERR" Then
                         Dim DateT As Date = CDate(RTime)
-                        RTime = Format(DateT, "yyyy年MM月dd日").ToString
+                        RTime = Format(DateT, "yyyy年MM月dd日")
                     Else
                         RTime = "获取失败"
                     End If
                     UpdP = moTh(0)
                     If UpdP <> "UPERR" Then
                         Dim DateT As Date = CDate(UpdP)
-                        UpdP = Format(DateT, "yyyy年MM月dd日").ToString
+                        UpdP = Format(DateT, "yyyy年MM月dd日")
                     Else
                         UpdP = "获取失败"
                     End If
                     ExpT = moTh(2)
                     If ExpT <> "EXERR" Then
                         Dim DateT As Date = CDate(ExpT)
-                        ExpT = Format(DateT, "yyyy年MM月dd日").ToString
+                        ExpT = Format(DateT, "yyyy年MM月dd日")
                     Else
                         ExpT = "获取失败"
                     End If
@@ -649,7 +649,7 @@ Public Class baidu
             write1.WriteLine("")
             write1.Close()
         End If
-        Dim xxxf As String = Module1.writetext(TxtPath, 2, TxtValue)
+        Module1.writetext(TxtPath, 2, TxtValue)
     End Sub
     ''' <summary>
     ''' Example: "C:\a\b.txt" checks "C:\a\".

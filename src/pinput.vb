@@ -220,7 +220,7 @@ Public Class pInput
                             CreatDate = TimeArr(1)
                             If CreatDate <> "CRERR" Then
                                 Dim CreatDates As Date = CType(CreatDate, Date)
-                                CreatDate = Format(CreatDates, "yyyy年MM月dd日").ToString
+                                CreatDate = Format(CreatDates, "yyyy年MM月dd日")
                             Else
                                 CreatDate = "获取失败"
                             End If
@@ -228,7 +228,7 @@ Public Class pInput
                             UpDate = TimeArr(0)
                             If UpDate <> "UPERR" Then
                                 Dim UpDates As Date = CType(UpDate, Date)
-                                UpDate = Format(UpDates, "yyyy年MM月dd日").ToString
+                                UpDate = Format(UpDates, "yyyy年MM月dd日")
                             Else
                                 UpDate = "获取失败"
                             End If
@@ -236,7 +236,7 @@ Public Class pInput
                             DelDate = TimeArr(2)
                             If DelDate <> "EXERR" Then
                                 Dim DelDates As Date = CType(DelDate, Date)
-                                DelDate = Format(DelDates, "yyyy年MM月dd日").ToString
+                                DelDate = Format(DelDates, "yyyy年MM月dd日")
                             Else
                                 DelDate = "获取失败"
                             End If
@@ -470,7 +470,7 @@ Public Class pInput
             sp.WriteLine("")
             sp.Close()
         End If
-        Dim texts As String = writetext(TxtPath, 2, TxtValue)
+        writetext(TxtPath, 2, TxtValue)
     End Sub
     ''' <summary>
     ''' Drops the last path segment and checks that the parent folder exists, so "C:\a\b.txt" checks

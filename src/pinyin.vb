@@ -440,21 +440,21 @@ Public Class pinyin
                                 Czinfo1 = myInfArr(1)
                                 If Czinfo1 <> "CRERR" Then
                                     tmpinfo = CDate(Czinfo1)
-                                    Czinfo1 = Format(tmpinfo, "yyyy年MM月dd日").ToString
+                                    Czinfo1 = Format(tmpinfo, "yyyy年MM月dd日")
                                 Else
                                     Czinfo1 = "获取失败"
                                 End If
                                 Czinfo2 = myInfArr(0)
                                 If Czinfo2 <> "UPERR" Then
                                     tmpinfo = CDate(Czinfo2)
-                                    Czinfo2 = Format(tmpinfo, "yyyy年MM月dd日").ToString
+                                    Czinfo2 = Format(tmpinfo, "yyyy年MM月dd日")
                                 Else
                                     Czinfo2 = "获取失败"
                                 End If
                                 Czinfo3 = myInfArr(2)
                                 If Czinfo3 <> "EXERR" Then
                                     tmpinfo = CDate(Czinfo3)
-                                    Czinfo3 = Format(tmpinfo, "yyyy年MM月dd日").ToString
+                                    Czinfo3 = Format(tmpinfo, "yyyy年MM月dd日")
                                 Else
                                     Czinfo3 = "获取失败"
                                 End If
@@ -557,8 +557,8 @@ Public Class pinyin
             ' entries. Prices are stored in hundredths and rounded, e.g. 5500 becomes 55.
             For i3 = 1 To UBound(CpList)
                 If CpList(i3) = myd3 Then
-                    Me.nowprice = CInt(CInt(CpList(i3 + 1)) / 100)
-                    Me.xuuprice = CInt(CInt(CpList(i3 + 2)) / 100)
+                    Me.nowprice = CInt(CpList(i3 + 1)) / 100
+                    Me.xuuprice = CInt(CpList(i3 + 2)) / 100
                 End If
             Next
             Dim SelectDomain2 As String
@@ -582,9 +582,6 @@ Public Class pinyin
     End Sub
 
     Private Sub DataGridView2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView2.Click
-        ' No row is current while the grid is empty.
-        If DataGridView2.CurrentRow Is Nothing Then Exit Sub
-        Dim he As Double = DataGridView2.CurrentRow.Index
     End Sub
 
     Private Sub NoDoList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoDoList.SelectedIndexChanged
@@ -598,8 +595,8 @@ Public Class pinyin
         ' Same extension and price lookup as in DataGridView2_CellContentClick.
         For i3 = 1 To UBound(CpList)
             If CpList(i3) = myd3 Then
-                Me.nowprice = CInt(CInt(CpList(i3 + 1)) / 100)
-                Me.xuuprice = CInt(CInt(CpList(i3 + 2)) / 100)
+                Me.nowprice = CInt(CpList(i3 + 1)) / 100
+                Me.xuuprice = CInt(CpList(i3 + 2)) / 100
             End If
         Next
         Dim SelectDomain2 As String
@@ -646,14 +643,13 @@ Public Class pinyin
         End If
     End Sub
     Private Sub RemDolist(ByVal TxtPath As String, ByVal TxtValue As String)
-        Dim newstr As String
         ' A missing file is first created with one empty line, and then writetext adds the list.
         If blnFileExist(TxtPath) = False Then '如果没有此文件则创建
             Dim FS As New IO.StreamWriter(TxtPath)
             FS.WriteLine("")
             FS.Close()
         End If
-        newstr = writetext(TxtPath, 2, TxtValue)
+        writetext(TxtPath, 2, TxtValue)
     End Sub
     ''' <summary>
     ''' Checks the folder part of a file path, e.g. "C:\a\b.txt" tests "C:\a\".
