@@ -316,8 +316,8 @@ Public Class English
                 If NowStr <> "" Then
                     ' NowDoid counts the names in the grid, and workers only claim rows below it.
                     ' It is raised once the row is added, so no worker claims a missing row.
-                    Dim test As Integer = NowDoid
-                    Dim str As String = test & "|" & NowStr : Dim DH3 As New DelegateHandler(AddressOf GridViewCmd3) : Me.Invoke(DH3, str)
+                    Dim RowId As Integer = NowDoid
+                    Dim str As String = RowId & "|" & NowStr : Dim DH3 As New DelegateHandler(AddressOf GridViewCmd3) : Me.Invoke(DH3, str)
                     NowDoid = NowDoid + 1
                 End If
                 System.Threading.Thread.Sleep(10)
@@ -335,10 +335,10 @@ Public Class English
         Dim RegPrintNu As Double
         Dim nowdo As String
         Dim IsZcOka As String
-        Dim RegTimes As String
+        Dim ExpireTime As String
 
         Dim BeginTime As String
-        Dim ExpireTime As String
+        Dim UpdateTime As String
 
 
         ' The eleven workers share DCount as the next row to check, and they stop once it reaches
@@ -372,10 +372,10 @@ Public Class English
                     Dim ReAllreg As String
                     ReAllreg = "no"
                     BeginTime = "未知"
+                    UpdateTime = "未知"
                     ExpireTime = "未知"
-                    RegTimes = "未知"
                     ' "no" means free and "" a failed lookup. Any other result is split on "|",
-                    ' and fields 0, 1 and 2 feed ExpireTime, BeginTime and RegTimes. UPERR, CRERR
+                    ' and fields 0, 1 and 2 feed UpdateTime, BeginTime and ExpireTime. UPERR, CRERR
                     ' and EXERR each mark one field that could not be read. Fewer than three
                     ' fields leaves all three unknown.
                     If IsZcOka = "no" Then
@@ -395,30 +395,30 @@ Public Class English
                                 BeginTime = "获取失败"
                             End If
 
-                            ExpireTime = ReArr(0)
-                            If ExpireTime <> "UPERR" Then
+                            UpdateTime = ReArr(0)
+                            If UpdateTime <> "UPERR" Then
+                                xTime = UpdateTime
+                                UpdateTime = Format(xTime, "yyyy年MM月dd日")
+                            Else
+                                UpdateTime = "获取失败"
+                            End If
+
+                            ExpireTime = ReArr(2)
+                            If ExpireTime <> "EXERR" Then
                                 xTime = ExpireTime
                                 ExpireTime = Format(xTime, "yyyy年MM月dd日")
                             Else
                                 ExpireTime = "获取失败"
                             End If
-
-                            RegTimes = ReArr(2)
-                            If RegTimes <> "EXERR" Then
-                                xTime = RegTimes
-                                RegTimes = Format(xTime, "yyyy年MM月dd日")
-                            Else
-                                RegTimes = "获取失败"
-                            End If
                         Else
                             BeginTime = "未知"
+                            UpdateTime = "未知"
                             ExpireTime = "未知"
-                            RegTimes = "未知"
                         End If
                     End If
-                    ' The field order is index|status|begin|expire|regtimes|domain, and
+                    ' The field order is index|status|begin|update|expire|domain, and
                     ' GridViewCmd2 reads it back by position.
-                    Dim NowDoAll As String = RegPrintNu & "|" & ReAllreg & "|" & BeginTime & "|" & ExpireTime & "|" & RegTimes & "|" & nowdo
+                    Dim NowDoAll As String = RegPrintNu & "|" & ReAllreg & "|" & BeginTime & "|" & UpdateTime & "|" & ExpireTime & "|" & nowdo
                     Dim DH2 As DelegateHandler = New DelegateHandler(AddressOf GridViewCmd2) : Me.Invoke(DH2, NowDoAll)
                 End If
             End If
@@ -437,26 +437,26 @@ RA:
     ''' </summary>
     Private Sub GridViewCmd2(ByVal Dnall As String)
         Dim NowStr As Array = Split(Dnall, "|")
+        Dim NowSta As String
         Dim NowDo As String
-        Dim NowAlt As String
         Dim NowBeg As String
+        Dim NowUp As String
         Dim NowExp As String
-        Dim NowRe As String
         Dim NowNum As Double = NowStr(0)
-        NowDo = NowStr(1)
+        NowSta = NowStr(1)
         NowBeg = NowStr(2)
-        NowExp = NowStr(3)
-        NowRe = NowStr(4)
-        NowAlt = NowStr(5)
+        NowUp = NowStr(3)
+        NowExp = NowStr(4)
+        NowDo = NowStr(5)
         Me.DataGridView2.Rows(NowNum).Cells(2).Value = "查询结束"
-        Me.DataGridView2.Rows(NowNum).Cells(3).Value = NowDo
-        If NowDo = "未被注册" Then
+        Me.DataGridView2.Rows(NowNum).Cells(3).Value = NowSta
+        If NowSta = "未被注册" Then
             Me.DataGridView2.Rows(NowNum).Cells(3).Style.ForeColor = Color.Blue
-            Me.NoDoList.Items.Add(NowAlt)
+            Me.NoDoList.Items.Add(NowDo)
         End If
         Me.DataGridView2.Rows(NowNum).Cells(4).Value = NowBeg
-        Me.DataGridView2.Rows(NowNum).Cells(5).Value = NowExp
-        Me.DataGridView2.Rows(NowNum).Cells(6).Value = NowRe
+        Me.DataGridView2.Rows(NowNum).Cells(5).Value = NowUp
+        Me.DataGridView2.Rows(NowNum).Cells(6).Value = NowExp
         Me.DataGridView2.Rows(NowNum).Cells(7).Value = "未知"
     End Sub
     ''' <summary>
@@ -503,16 +503,16 @@ RA:
             Dim SelRow As Double
             SelRow = Me.DataGridView2.SelectedCells(0).RowIndex
             NowDo = Me.DataGridView2.Rows(SelRow).Cells(1).Value.ToString()
-            Dim test As Object
+            Dim Suffix As Object
             nowprice = 0
             xuuprice = 0
             ' Everything up to and including the first dot is removed, so "abc.com.cn" gives
             ' "com.cn" as the price key.
-            test = Replace(NowDo, Microsoft.VisualBasic.Left(NowDo, InStr(NowDo, ".")), "")
+            Suffix = Replace(NowDo, Microsoft.VisualBasic.Left(NowDo, InStr(NowDo, ".")), "")
             ' CpList is read as name, new price, renewal price, with amounts in hundredths. Index
             ' 0 is never compared.
             For i As Integer = 1 To UBound(CpList)
-                If CpList(i) = test Then
+                If CpList(i) = Suffix Then
                     ' nowprice is an Integer, so the quotient is rounded to even. 2950 gives 29.5,
                     ' stored as 30, which does not pass the > 30 test.
                     Me.nowprice = CpList(i + 1) / 100
@@ -545,12 +545,12 @@ RA:
     Private Sub NoDoList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoDoList.SelectedIndexChanged
         If Me.NoDoList.SelectedItem Is Nothing Then Exit Sub
         SelectDomain = Me.NoDoList.SelectedItem.ToString()
-        Dim test As Object
+        Dim Suffix As Object
         nowprice = 0
         xuuprice = 0
-        test = Replace(SelectDomain, Microsoft.VisualBasic.Left(SelectDomain, InStr(SelectDomain, ".")), "")
+        Suffix = Replace(SelectDomain, Microsoft.VisualBasic.Left(SelectDomain, InStr(SelectDomain, ".")), "")
         For i As Integer = 1 To UBound(CpList)
-            If CpList(i) = test Then
+            If CpList(i) = Suffix Then
                 Me.nowprice = CInt(CpList(i + 1)) / 100
                 Me.xuuprice = CInt(CpList(i + 2)) / 100
             End If

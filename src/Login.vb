@@ -110,7 +110,7 @@ Public Class Login
         BuildFolder(Application.StartupPath & "\拼音域名查询结果")
         BuildFolder(Application.StartupPath & "\英语域名查询结果")
         BuildFolder(Application.StartupPath & "\词条域名查询结果")
-        UpdataTh = New Threading.Thread(AddressOf GetServerBois)
+        UpdataTh = New Threading.Thread(AddressOf GetServerBios)
         UpdataTh.Start()
     End Sub
     Private Function blnDirExist(ByVal strPath As String) As Boolean
@@ -177,20 +177,18 @@ Public Class Login
             GetPass = ""
         End Try
     End Function
-    Private Sub GetServerBois()
+    Private Sub GetServerBios()
         On Error Resume Next
-        Dim BoisNamb As String
-        Dim HTMLcontent As Double, fkeyword As Array, Up_URL As String
+        Dim ServerBios As Double, UpdateFields As Array, Up_URL As String
         Dim gefw As GetHtml
         Up_URL = "http://vendor.example/softdown/update.html"
         gefw = New GetHtml
         Dim uData As String = gefw.GetHTML(Up_URL, "GB2312")
-        fkeyword = Split(uData, "|")
-        BoisNamb = fkeyword(0)
-        HTMLcontent = BoisNamb
-        If SoftBios < HTMLcontent Then
-            Dim Savej As New DelegateHandler(AddressOf ShowUpdata)
-            Me.Invoke(Savej, "me")
+        UpdateFields = Split(uData, "|")
+        ServerBios = UpdateFields(0)
+        If SoftBios < ServerBios Then
+            Dim ShowUpdataHandler As New DelegateHandler(AddressOf ShowUpdata)
+            Me.Invoke(ShowUpdataHandler, "me")
         End If
     End Sub
 

@@ -273,9 +273,9 @@ Public Class RobDomain
                     GetDo6 = "未知"
                 End If
             End If
-            Dim TestAbc As String = Dorowid & "|" & GetDo2 & "|" & GetDo3 & "|" & GetDo5 & "|" & GetDo6 & "|" & DoDomain
+            Dim DoneAll As String = Dorowid & "|" & GetDo2 & "|" & GetDo3 & "|" & GetDo5 & "|" & GetDo6 & "|" & DoDomain
             Dim delegateAgent As New DelegateHandler(AddressOf Me.GridViewCmd2)
-            Me.Invoke(delegateAgent, TestAbc)
+            Me.Invoke(delegateAgent, DoneAll)
         End While
     End Sub
 
@@ -446,9 +446,9 @@ Public Class RobDomain
             TextBox1.Text = ""
             Exit Sub
         End If
-        Dim Urlgetmoney As String = "http://domainhost.example/softcilent/userlogin.asp?action=addqd&userid=" & CUSER & "&password=" & CPASS & "&domain=" & RobDomain
+        Dim AddUrl As String = "http://domainhost.example/softcilent/userlogin.asp?action=addqd&userid=" & CUSER & "&password=" & CPASS & "&domain=" & RobDomain
         Dim GetUrlMeth As New GetHtml
-        Dim iMyYue As String = GetUrlMeth.GetHTML(Urlgetmoney, "GB2312")
+        GetUrlMeth.GetHTML(AddUrl, "GB2312")
         DataGridView2.Rows.Clear()
         ThDo = New Threading.Thread(AddressOf GetDoList)
         ThDo.Start()

@@ -110,8 +110,8 @@ Public Class RuleDo
                     ' Ids start at 0 and match the grid row index. GridViewCmd3 adds the row and
                     ' shows id + 1.
                     NowDoid = NowDoid + 1
-                    Dim [CSTR] As Integer = NowDoid - 1
-                    Dim CHID As String = [CSTR] & "|" & PreStr
+                    Dim RowId As Integer = NowDoid - 1
+                    Dim CHID As String = RowId & "|" & PreStr
                     ' Grid rows are touched only on the UI thread, hence Invoke.
                     Me.Invoke(New DelegateHandler(AddressOf GridViewCmd3), CHID)
                     '先有行再入队，查询线程才不会写到还没有的行
@@ -306,22 +306,22 @@ Public Class RuleDo
         Application.DoEvents()
         Dim DoneStr As Array = Split(Dnall, "|")
         Dim t1 As Double = DoneStr(0)
-        Dim int2 As String = DoneStr(1)
-        Dim int4 As String = DoneStr(2)
-        Dim int5 As String = DoneStr(3)
-        Dim int6 As String = DoneStr(4)
-        Dim int3 As String = DoneStr(5)
+        Dim RegSta As String = DoneStr(1)
+        Dim CrTime As String = DoneStr(2)
+        Dim UpTime As String = DoneStr(3)
+        Dim ExTime As String = DoneStr(4)
+        Dim DoName As String = DoneStr(5)
 
         DataGridView2.Rows(t1).Cells(2).Value = "查询结束"
-        DataGridView2.Rows(t1).Cells(3).Value = int2
-        If int2 = "未被注册" Then
+        DataGridView2.Rows(t1).Cells(3).Value = RegSta
+        If RegSta = "未被注册" Then
             DataGridView2.Rows(t1).Cells(3).Style.ForeColor = Color.Blue
-            NoDoList.Items.Add(int3)
+            NoDoList.Items.Add(DoName)
 
         End If
-        DataGridView2.Rows(t1).Cells(4).Value = int4
-        DataGridView2.Rows(t1).Cells(5).Value = int5
-        DataGridView2.Rows(t1).Cells(6).Value = int6
+        DataGridView2.Rows(t1).Cells(4).Value = CrTime
+        DataGridView2.Rows(t1).Cells(5).Value = UpTime
+        DataGridView2.Rows(t1).Cells(6).Value = ExTime
 
     End Sub
     Private Sub GridViewCmd3(ByVal Dnall As String)
@@ -329,12 +329,12 @@ Public Class RuleDo
         Application.DoEvents()
         Dim DoneStr As Array = Split(Dnall, "|")
         Dim t1 As Double = DoneStr(0)
-        Dim int2 As String = DoneStr(1)
+        Dim DoName As String = DoneStr(1)
         If t1 >= DataGridView2.Rows.Count Then
             DataGridView2.Rows.Add()
         End If
         DataGridView2.Rows(t1).Cells(0).Value = t1 + 1
-        DataGridView2.Rows(t1).Cells(1).Value = int2
+        DataGridView2.Rows(t1).Cells(1).Value = DoName
         DataGridView2.Rows(t1).Cells(2).Value = "等待查询"
         DataGridView2.Rows(t1).Cells(3).Value = "未知"
         DataGridView2.Rows(t1).Cells(4).Value = "未知"
