@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MyInFo
     Inherits System.Windows.Forms.Form

@@ -1,4 +1,3 @@
-Imports System.Windows.Forms
 Public Class MyInFo
     Private myLeftBtnS As New ArrayList
     Dim MyLeftBtn As Label

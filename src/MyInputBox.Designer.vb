@@ -1,4 +1,3 @@
-Imports System.Drawing
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MyInputBox
     Inherits System.Windows.Forms.UserControl

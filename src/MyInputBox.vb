@@ -1,5 +1,3 @@
-Imports System.Drawing
-
 Public Class MyInputBox
     Private BgPic As Bitmap
     Private InputTxt As String

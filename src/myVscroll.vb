@@ -1,4 +1,3 @@
-Imports System.Drawing
 Public Class myVscroll
     Private ShapeT As Integer = 10
     Private ShapeH As Integer = 217
