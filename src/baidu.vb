@@ -40,7 +40,7 @@ Public Class baidu
     ''' </summary>
     Dim DoGridArr As String = ""
     ''' <summary>
-    ''' These sizes must match the loops in Button2_Click and Button3_Click_1.
+    ''' These sizes must match the loops in Button2_Click and Button3_Click.
     ''' </summary>
     Dim ThCai(3) As Threading.Thread
     Dim ThPv(5) As Threading.Thread
@@ -105,7 +105,7 @@ Public Class baidu
         ChaPara5 = WZ(4)
         ChaPara6 = WZ(5)
         ' The workers of an earlier start stop first: their slots are reused below.
-        Button3_Click_1(sender, e)
+        Button3_Click(sender, e)
 
         For i As Integer = 0 To 3
             ThCai(i) = New Thread(AddressOf Ciji_sub)
@@ -460,8 +460,6 @@ Public Class baidu
             End If
         Next
     End Sub
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-    End Sub
     Private Sub TsoDomain()
         On Error Resume Next
         While (Thread.CurrentThread.ThreadState And ThreadState.AbortRequested) = 0
@@ -670,12 +668,12 @@ Public Class baidu
     ''' The workers stop with the window.
     ''' </summary>
     Private Sub baidu_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
-        Button3_Click_1(sender, e)
+        Button3_Click(sender, e)
     End Sub
     ''' <summary>
     ''' On Error Resume Next also covers slots that are still Nothing before the first start.
     ''' </summary>
-    Private Sub Button3_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
 
         On Error Resume Next
         For i = 0 To 3

@@ -30,7 +30,7 @@ Public Class pInput
     ''' by 100, so 5500 gives 55.
     ''' </summary>
     Dim CpList As Array = Split(CPRICE, "|")
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub pInput_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim myFormSet As New FormSet
         myFormSet.myFormSet(Me)
         ' Without this bound a borderless form maximizes over the taskbar.
@@ -48,9 +48,6 @@ Public Class pInput
     End Sub
     Private Sub pInput_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ShowHideForm(Me, CmdList)
-    End Sub
-    Private Sub pInput_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
-
     End Sub
     Private Sub MinBtn_MouseClick(ByVal sender As Object, ByVal e As System.EventArgs)
 
