@@ -232,48 +232,48 @@ Public Class RobDomain
                 Exit Sub
             End If
             Dim DoDomain As String = ListArr(Do1)
-            Dim GetDo1 As String = myDoCmd.DoMainIsReg(DoDomain)
-            Dim GetDo2 As String = "未被注册"
-            Dim GetDo3 As String = "未知"
-            Dim GetDo5 As String = "未知"
-            Dim GetDo6 As String = "未知"
-            If GetDo1 = "no" Then
-                GetDo2 = "未被注册"
-            ElseIf GetDo1 = "" Then
+            Dim RegAnswer As String = myDoCmd.DoMainIsReg(DoDomain)
+            Dim RegSta As String = "未被注册"
+            Dim CrTime As String = "未知"
+            Dim UpTime As String = "未知"
+            Dim ExTime As String = "未知"
+            If RegAnswer = "no" Then
+                RegSta = "未被注册"
+            ElseIf RegAnswer = "" Then
                 '查询失败，不算已注册
-                GetDo2 = "获取失败"
+                RegSta = "获取失败"
             Else
-                GetDo2 = "已被注册"
-                Dim DoArry As Array = Split(GetDo1, "|")
+                RegSta = "已被注册"
+                Dim DoArry As Array = Split(RegAnswer, "|")
                 If UBound(DoArry, 1) >= 2 Then
-                    GetDo3 = DoArry(1)
-                    If GetDo3 <> "CRERR" Then
-                        Dim aTime As Date = GetDo3
-                        GetDo3 = Format(aTime, "yyyy年MM月dd日")
+                    CrTime = DoArry(1)
+                    If CrTime <> "CRERR" Then
+                        Dim aTime As Date = CrTime
+                        CrTime = Format(aTime, "yyyy年MM月dd日")
                     Else
-                        GetDo3 = "获取失败"
+                        CrTime = "获取失败"
                     End If
-                    GetDo5 = DoArry(0)
-                    If GetDo5 <> "UPERR" Then
-                        Dim aTime As Date = GetDo5
-                        GetDo5 = Format(aTime, "yyyy年MM月dd日")
+                    UpTime = DoArry(0)
+                    If UpTime <> "UPERR" Then
+                        Dim aTime As Date = UpTime
+                        UpTime = Format(aTime, "yyyy年MM月dd日")
                     Else
-                        GetDo5 = "获取失败"
+                        UpTime = "获取失败"
                     End If
-                    GetDo6 = DoArry(2)
-                    If GetDo6 <> "EXERR" Then
-                        Dim aTime As Date = GetDo6
-                        GetDo6 = Format(aTime, "yyyy年MM月dd日")
+                    ExTime = DoArry(2)
+                    If ExTime <> "EXERR" Then
+                        Dim aTime As Date = ExTime
+                        ExTime = Format(aTime, "yyyy年MM月dd日")
                     Else
-                        GetDo6 = "获取失败"
+                        ExTime = "获取失败"
                     End If
                 Else
-                    GetDo3 = "未知"
-                    GetDo5 = "未知"
-                    GetDo6 = "未知"
+                    CrTime = "未知"
+                    UpTime = "未知"
+                    ExTime = "未知"
                 End If
             End If
-            Dim DoneAll As String = Dorowid & "|" & GetDo2 & "|" & GetDo3 & "|" & GetDo5 & "|" & GetDo6 & "|" & DoDomain
+            Dim DoneAll As String = Dorowid & "|" & RegSta & "|" & CrTime & "|" & UpTime & "|" & ExTime & "|" & DoDomain
             Dim delegateAgent As New DelegateHandler(AddressOf Me.GridViewCmd2)
             Me.Invoke(delegateAgent, DoneAll)
         End While
@@ -283,18 +283,18 @@ Public Class RobDomain
         On Error Resume Next
         Dim mDnall As Array = Split(Dnall, "|")
         Dim DoRowid As Double = mDnall(0)
-        Dim GetDo2 As String = mDnall(1)
-        Dim GetDo3 As String = mDnall(2)
-        Dim GetDo5 As String = mDnall(3)
-        Dim GetDo6 As String = mDnall(4)
+        Dim RegSta As String = mDnall(1)
+        Dim CrTime As String = mDnall(2)
+        Dim UpTime As String = mDnall(3)
+        Dim ExTime As String = mDnall(4)
         DataGridView2.Rows(DoRowid).Cells(2).Value = "查询结束"
-        DataGridView2.Rows(DoRowid).Cells(3).Value = GetDo2
-        If GetDo2 = "未被注册" Then
+        DataGridView2.Rows(DoRowid).Cells(3).Value = RegSta
+        If RegSta = "未被注册" Then
             DataGridView2.Rows(DoRowid).Cells(3).Style.ForeColor = Color.Blue
         End If
-        DataGridView2.Rows(DoRowid).Cells(4).Value = GetDo3
-        DataGridView2.Rows(DoRowid).Cells(5).Value = GetDo5
-        DataGridView2.Rows(DoRowid).Cells(6).Value = GetDo6
+        DataGridView2.Rows(DoRowid).Cells(4).Value = CrTime
+        DataGridView2.Rows(DoRowid).Cells(5).Value = UpTime
+        DataGridView2.Rows(DoRowid).Cells(6).Value = ExTime
     End Sub
 
     Private Sub GetDoStgIng()
@@ -361,9 +361,9 @@ Public Class RobDomain
                     Threading.Thread.Sleep(100)
                     Continue While
                 End If
-                Dim MyGetGg As Object = GetDoOtr.GETOTPR(MyDomain)
+                Dim MyGetBdInc As Object = GetDoOtr.GETOTPR(MyDomain)
                 Dim MyGetBd As Object = GetDoOtr.GETBDPR(MyDomain)
-                Dim gdoprint As String = DoNum - 1 & "|" & MyGetGg & "|" & MyGetBd & "|" & MyDomain
+                Dim gdoprint As String = DoNum - 1 & "|" & MyGetBdInc & "|" & MyGetBd & "|" & MyDomain
                 Dim delegateAgent As New DelegateHandler(AddressOf Me.GridViewCmd3)
                 Me.Invoke(delegateAgent, gdoprint)
                 Threading.Thread.Sleep(100)
@@ -384,9 +384,9 @@ Public Class RobDomain
                     Threading.Thread.Sleep(100)
                     Continue While
                 End If
-                Dim MyGetBD As Object = GetDoOtr.GETGGPR(MyDomain)
-                Dim MyGetBaiInc As Object = GetDoOtr.GETBAVAl(MyDomain, 1)
-                Dim gdoprint As String = DoNum - 1 & "|" & MyGetBD & "|" & MyGetBaiInc
+                Dim MyGetGgPr As Object = GetDoOtr.GETGGPR(MyDomain)
+                Dim MyGetIcp As Object = GetDoOtr.GETBAVAl(MyDomain, 1)
+                Dim gdoprint As String = DoNum - 1 & "|" & MyGetGgPr & "|" & MyGetIcp
                 Dim delegateAgent As New DelegateHandler(AddressOf Me.GridViewCmd4)
                 Me.Invoke(delegateAgent, gdoprint)
                 Threading.Thread.Sleep(100)
@@ -399,24 +399,24 @@ Public Class RobDomain
         Application.DoEvents()
         Dim mDnall As Array = Split(Dnall, "|")
         Dim DoRowid As Double = mDnall(0)
-        Dim GetDo2 As String = mDnall(1)
-        Dim GetDo3 As String = mDnall(2)
-        Dim GetDo5 As String = mDnall(3)
-        Dim GetDo6 As String = mDnall(4)
-        DataGridView2.Rows(DoRowid).Cells(7).Value = GetDo6
-        DataGridView2.Rows(DoRowid).Cells(9).Value = GetDo2
-        DataGridView2.Rows(DoRowid).Cells(10).Value = GetDo3
-        DataGridView2.Rows(DoRowid).Cells(11).Value = GetDo5
+        Dim BdInc As String = mDnall(1)
+        Dim BdLink As String = mDnall(2)
+        Dim GgInc As String = mDnall(3)
+        Dim BdPr As String = mDnall(4)
+        DataGridView2.Rows(DoRowid).Cells(7).Value = BdPr
+        DataGridView2.Rows(DoRowid).Cells(9).Value = BdInc
+        DataGridView2.Rows(DoRowid).Cells(10).Value = BdLink
+        DataGridView2.Rows(DoRowid).Cells(11).Value = GgInc
     End Sub
 
     Private Sub GridViewCmd4(ByVal Dnall As String)
         Application.DoEvents()
         Dim mDnall As Array = Split(Dnall, "|")
         Dim DoRowid As Double = mDnall(0)
-        Dim GetDo2 As String = mDnall(1)
-        Dim GetDo3 As String = mDnall(2)
-        DataGridView2.Rows(DoRowid).Cells(8).Value = GetDo2
-        DataGridView2.Rows(DoRowid).Cells(12).Value = GetDo3
+        Dim GgPr As String = mDnall(1)
+        Dim IcpInfo As String = mDnall(2)
+        DataGridView2.Rows(DoRowid).Cells(8).Value = GgPr
+        DataGridView2.Rows(DoRowid).Cells(12).Value = IcpInfo
     End Sub
 
     Private Sub NoRegDoBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NoRegDoBox1.MouseDown

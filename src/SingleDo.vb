@@ -312,9 +312,9 @@ Public Class SingleDo
                     Thread.Sleep(100)
                     Continue While
                 Else
-                    Dim PvMain As Object = GetDoOtr.GETGGPR(PrDomain)
-                    Dim PvBd As Object = GetDoOtr.GETBAVAl(PrDomain, 1)
-                    Dim PvAll As String = PrI - 1 & "|" & PvMain & "|" & PvBd
+                    Dim PvGgPr As Object = GetDoOtr.GETGGPR(PrDomain)
+                    Dim PvIcp As Object = GetDoOtr.GETBAVAl(PrDomain, 1)
+                    Dim PvAll As String = PrI - 1 & "|" & PvGgPr & "|" & PvIcp
                     '更新控件信息（GridView）
                     Dim MyD As New DelegateHandler(AddressOf GridViewCmd4)
                     Me.Invoke(MyD, New Object() {PvAll})

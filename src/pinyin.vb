@@ -141,7 +141,7 @@ Public Class pinyin
             MsgBox("抱歉，该功能暂未对普通用户开放")
             Exit Sub
         End If
-        Dim mystr As Object, mystr1 As Object, miao As Object, mianm As Object, nextstr As String, myarr89
+        Dim mystr As Object, mystr1 As Object, FirstSet As Object, SecondSet As Object, nextstr As String, PinSets
         nextstr = ""
         If PinSelSel1 = "" Then
             MsgBox("请选择拼音类型（可多选）")
@@ -150,13 +150,13 @@ Public Class pinyin
             IsABAB = False
             ' PinSelSel1 always starts with "|", so element 0 is empty and UBound equals the
             ' number of syllable sets chosen.
-            myarr89 = Split(PinSelSel1, "|")
+            PinSets = Split(PinSelSel1, "|")
             Select Case Pin3SelStr
                 ' AA doubles every syllable of the one chosen set, e.g. "ba" becomes "baba".
                 Case "AA"
-                    If UBound(myarr89) = 1 Then
-                        miao = myarr89(1)
-                        mystr1 = ReplacePstr(miao)
+                    If UBound(PinSets) = 1 Then
+                        FirstSet = PinSets(1)
+                        mystr1 = ReplacePstr(FirstSet)
                         mystr = Split(mystr1, ",")
                         For k9 = 0 To UBound(mystr)
                             nextstr = nextstr & mystr(k9) & mystr(k9) & ","
@@ -168,49 +168,49 @@ Public Class pinyin
                 ' AAB doubles the first set and keeps the second set as it is, in its own "|"
                 ' group.
                 Case "AAB"
-                    Select Case UBound(myarr89)
+                    Select Case UBound(PinSets)
                         Case 2
-                            miao = myarr89(1)
-                            mianm = myarr89(2)
-                            mystr1 = ReplacePstr(miao)
+                            FirstSet = PinSets(1)
+                            SecondSet = PinSets(2)
+                            mystr1 = ReplacePstr(FirstSet)
                             mystr = Split(mystr1, ",")
                             For k9 = 0 To UBound(mystr)
                                 nextstr = nextstr & mystr(k9) & mystr(k9) & ","
                             Next
-                            nextstr = nextstr & "|" & ReplacePstr(mianm)
+                            nextstr = nextstr & "|" & ReplacePstr(SecondSet)
                         Case Else
                             MsgBox("AAB模式只针对双拼音查询方式，其他方式默认采用AB模式")
                             nextstr = ReplacePstr(PinSelSel1)
                     End Select
                 Case "ABB"
-                    Select Case UBound(myarr89)
+                    Select Case UBound(PinSets)
                         Case 2
-                            miao = myarr89(1)
-                            mianm = myarr89(2)
-                            mystr1 = ReplacePstr(mianm)
+                            FirstSet = PinSets(1)
+                            SecondSet = PinSets(2)
+                            mystr1 = ReplacePstr(SecondSet)
                             mystr = Split(mystr1, ",")
                             For k9 = 0 To UBound(mystr)
                                 nextstr = nextstr & mystr(k9) & mystr(k9) & ","
                             Next
-                            ' miao is still a raw token such as "P2" here. The ReplacePstr call
+                            ' FirstSet is still a raw token such as "P2" here. The ReplacePstr call
                             ' further down expands it.
-                            nextstr = miao & "|" & nextstr
+                            nextstr = FirstSet & "|" & nextstr
                         Case Else
                             MsgBox("ABB模式只针对双拼音查询方式，其他方式默认采用AB模式")
                             nextstr = ReplacePstr(PinSelSel1)
                     End Select
                 Case "AABB"
-                    Select Case UBound(myarr89)
+                    Select Case UBound(PinSets)
                         Case 2
-                            miao = myarr89(1)
-                            mianm = myarr89(2)
-                            mystr1 = ReplacePstr(miao)
+                            FirstSet = PinSets(1)
+                            SecondSet = PinSets(2)
+                            mystr1 = ReplacePstr(FirstSet)
                             mystr = Split(mystr1, ",")
                             For k9 = 0 To UBound(mystr)
                                 nextstr = nextstr & mystr(k9) & mystr(k9) & ","
                             Next
                             nextstr = nextstr & "|"
-                            mystr1 = ReplacePstr(mianm)
+                            mystr1 = ReplacePstr(SecondSet)
                             mystr = Split(mystr1, ",")
                             For k9 = 0 To UBound(mystr)
                                 nextstr = nextstr & mystr(k9) & mystr(k9) & ","
@@ -220,7 +220,7 @@ Public Class pinyin
                             nextstr = ReplacePstr(PinSelSel1)
                     End Select
                 Case "ABAB"
-                    Select Case UBound(myarr89)
+                    Select Case UBound(PinSets)
                         Case 2
                             ' Only the flag is set and nextstr stays empty, so the run has just
                             ' the prefix and extension groups.
@@ -422,11 +422,11 @@ Public Class pinyin
                         Dim myDoStr As String = myDoCmd.DoMainIsReg(DoName)
                         Dim myinf As String = "no"
                         Dim myInfArr As Array
-                        Dim Czinfo1, Czinfo2, Czinfo3 As String
+                        Dim CrTime, UpTime, ExTime As String
                         Dim tmpinfo As Date
-                        Czinfo1 = "未知"
-                        Czinfo2 = "未知"
-                        Czinfo3 = "未知"
+                        CrTime = "未知"
+                        UpTime = "未知"
+                        ExTime = "未知"
                         If myDoStr = "no" Then
                             myinf = "未被注册"
                         ElseIf myDoStr = "" Then
@@ -437,38 +437,38 @@ Public Class pinyin
                             If UBound(myInfArr) >= 2 Then
                                 ' Index 1 goes to the 注册时间 column and index 0 to the 续费时间 column,
                                 ' so the column order differs from the order of the answer.
-                                Czinfo1 = myInfArr(1)
-                                If Czinfo1 <> "CRERR" Then
-                                    tmpinfo = CDate(Czinfo1)
-                                    Czinfo1 = Format(tmpinfo, "yyyy年MM月dd日")
+                                CrTime = myInfArr(1)
+                                If CrTime <> "CRERR" Then
+                                    tmpinfo = CDate(CrTime)
+                                    CrTime = Format(tmpinfo, "yyyy年MM月dd日")
                                 Else
-                                    Czinfo1 = "获取失败"
+                                    CrTime = "获取失败"
                                 End If
-                                Czinfo2 = myInfArr(0)
-                                If Czinfo2 <> "UPERR" Then
-                                    tmpinfo = CDate(Czinfo2)
-                                    Czinfo2 = Format(tmpinfo, "yyyy年MM月dd日")
+                                UpTime = myInfArr(0)
+                                If UpTime <> "UPERR" Then
+                                    tmpinfo = CDate(UpTime)
+                                    UpTime = Format(tmpinfo, "yyyy年MM月dd日")
                                 Else
-                                    Czinfo2 = "获取失败"
+                                    UpTime = "获取失败"
                                 End If
-                                Czinfo3 = myInfArr(2)
-                                If Czinfo3 <> "EXERR" Then
-                                    tmpinfo = CDate(Czinfo3)
-                                    Czinfo3 = Format(tmpinfo, "yyyy年MM月dd日")
+                                ExTime = myInfArr(2)
+                                If ExTime <> "EXERR" Then
+                                    tmpinfo = CDate(ExTime)
+                                    ExTime = Format(tmpinfo, "yyyy年MM月dd日")
                                 Else
-                                    Czinfo3 = "获取失败"
+                                    ExTime = "获取失败"
                                 End If
 
                             Else
-                                Czinfo1 = "未知"
-                                Czinfo2 = "未知"
-                                Czinfo3 = "未知"
+                                CrTime = "未知"
+                                UpTime = "未知"
+                                ExTime = "未知"
                             End If
                         End If
                         Dim myInput As String
                         ' Field order read by GridViewCmd2: row|result|index-1 date|index-0
                         ' date|expiry|name.
-                        myInput = mydelloc & "|" & myinf & "|" & Czinfo1 & "|" & Czinfo2 & "|" & Czinfo3 & "|" & DoName
+                        myInput = mydelloc & "|" & myinf & "|" & CrTime & "|" & UpTime & "|" & ExTime & "|" & DoName
                         Dim muop As DelegateHandler
                         muop = New DelegateHandler(AddressOf GridViewCmd2)
                         Me.Invoke(muop, myInput)
@@ -488,22 +488,22 @@ Public Class pinyin
         Dim DoRow As Double
         DoRow = CDbl(myarr(0))
         mystr = myarr(1)
-        Dim Czinfo1, Czinfo2, Czinfo3, Czinfo4 As String
-        Czinfo1 = myarr(2)
-        Czinfo2 = myarr(3)
-        Czinfo3 = myarr(4)
-        Czinfo4 = myarr(5)
+        Dim CrTime, UpTime, ExTime, DoName As String
+        CrTime = myarr(2)
+        UpTime = myarr(3)
+        ExTime = myarr(4)
+        DoName = myarr(5)
 
         DataGridView2.Rows(DoRow).Cells(2).Value = "查询结束"
         DataGridView2.Rows(DoRow).Cells(3).Value = mystr
         If mystr = "未被注册" Then
             DataGridView2.Rows(DoRow).Cells(3).Style.ForeColor = Color.Blue
             ' Only unregistered names go to NoDoList, which is the list Button3 saves.
-            NoDoList.Items.Add(Czinfo4)
+            NoDoList.Items.Add(DoName)
         End If
-        DataGridView2.Rows(DoRow).Cells(4).Value = Czinfo1
-        DataGridView2.Rows(DoRow).Cells(5).Value = Czinfo2
-        DataGridView2.Rows(DoRow).Cells(6).Value = Czinfo3
+        DataGridView2.Rows(DoRow).Cells(4).Value = CrTime
+        DataGridView2.Rows(DoRow).Cells(5).Value = UpTime
+        DataGridView2.Rows(DoRow).Cells(6).Value = ExTime
         ' The 删除时间 column is never filled and always shows 未知.
         DataGridView2.Rows(DoRow).Cells(7).Value = "未知"
 
