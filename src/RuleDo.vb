@@ -194,7 +194,7 @@ Public Class RuleDo
             If Len(RGL) >= 3 Then
 
                 Dim DonameList As String
-                Dim DONLS As String
+                Dim RegAnswer As String
                 Dim I1 As Integer, I2 As Integer
                 Dim strReg As String
                 I1 = InStr(3, RGL, "#")
@@ -221,7 +221,7 @@ Public Class RuleDo
                         Del = New DelegateHandler(AddressOf GridViewCmd1)
                         Me.Invoke(Del, Doid)
 
-                        DONLS = myDoCmd.DoMainIsReg(Donl)
+                        RegAnswer = myDoCmd.DoMainIsReg(Donl)
                         Dim rtn As String = "no"
                         Dim regt As String = "未知"
                         Dim uprt As String = "未知"
@@ -232,30 +232,30 @@ Public Class RuleDo
                         ' or EXERR stands in place of a date that could not be read. If fewer than
                         ' three fields come back, all three dates stay 未知. An empty answer is a failed
                         ' lookup.
-                        If DONLS = "no" Then
+                        If RegAnswer = "no" Then
                             rtn = "未被注册"
-                        ElseIf DONLS = "" Then
+                        ElseIf RegAnswer = "" Then
                             rtn = "获取失败"
                         Else
                             rtn = "已被注册"
-                            Dim pPubQRtn As Array = Split(DONLS, "|")
-                            If UBound(pPubQRtn) >= 2 Then
+                            Dim TimeArr As Array = Split(RegAnswer, "|")
+                            If UBound(TimeArr) >= 2 Then
 
-                                regt = pPubQRtn(1)
+                                regt = TimeArr(1)
                                 If regt <> "CRERR" Then
                                     Dim regt1 As Date = regt
                                     regt = Format(regt1, "yyyy年MM月dd日")
                                 Else
                                     regt = "获取失败"
                                 End If
-                                uprt = pPubQRtn(0)
+                                uprt = TimeArr(0)
                                 If uprt <> "UPERR" Then
                                     Dim uprt1 As Date = uprt
                                     uprt = Format(uprt1, "yyyy年MM月dd日")
                                 Else
                                     uprt = "获取失败"
                                 End If
-                                odut = pPubQRtn(2)
+                                odut = TimeArr(2)
                                 If odut <> "EXERR" Then
                                     Dim odut1 As Date = odut
                                     odut = Format(odut1, "yyyy年MM月dd日")

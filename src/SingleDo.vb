@@ -175,9 +175,9 @@ Public Class SingleDo
 
             '查询域名是否已经被注册
 
-            Dim DAlll As String
+            Dim RegAnswer As String
             Dim MyDo As String = MyDoList(DoID + 1)
-            DAlll = myDoCmd.DoMainIsReg(MyDo)
+            RegAnswer = myDoCmd.DoMainIsReg(MyDo)
             Dim RegSta As String
             RegSta = "未被注册"
             Dim CrTime As String = "未知"
@@ -185,17 +185,17 @@ Public Class SingleDo
             Dim ExTime As String = "未知"
 
 
-            If DAlll = "no" Then
+            If RegAnswer = "no" Then
                 RegSta = "未被注册"
-            ElseIf DAlll = "" Then
+            ElseIf RegAnswer = "" Then
                 '查询失败，不算已注册
                 RegSta = "获取失败"
             Else
                 RegSta = "已被注册"
-                Dim DTmall As Array
-                DTmall = Split(DAlll, "|")
-                If UBound(DTmall) >= 2 Then
-                    CrTime = DTmall(1)
+                Dim TimeArr As Array
+                TimeArr = Split(RegAnswer, "|")
+                If UBound(TimeArr) >= 2 Then
+                    CrTime = TimeArr(1)
                     If CrTime <> "CRERR" Then
                         Dim CrTime0 As Date
                         CrTime0 = CrTime
@@ -203,7 +203,7 @@ Public Class SingleDo
                     Else
                         CrTime = "获取失败"
                     End If
-                    UpTime = DTmall(0)
+                    UpTime = TimeArr(0)
                     If UpTime <> "UPERR" Then
                         Dim UpTime0 As Date
                         UpTime0 = UpTime
@@ -213,7 +213,7 @@ Public Class SingleDo
                     End If
 
 
-                    ExTime = DTmall(2)
+                    ExTime = TimeArr(2)
                     If ExTime <> "EXERR" Then
                         Dim ExTime0 As Date
                         ExTime0 = ExTime
