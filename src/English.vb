@@ -539,9 +539,6 @@ RA:
         End If
     End Sub
 
-    Private Sub DataGridView2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView2.Click
-    End Sub
-
     Private Sub NoDoList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoDoList.SelectedIndexChanged
         If Me.NoDoList.SelectedItem Is Nothing Then Exit Sub
         SelectDomain = Me.NoDoList.SelectedItem.ToString()

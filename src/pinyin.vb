@@ -581,9 +581,6 @@ Public Class pinyin
         End If
     End Sub
 
-    Private Sub DataGridView2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView2.Click
-    End Sub
-
     Private Sub NoDoList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NoDoList.SelectedIndexChanged
         If NoDoList.SelectedItem Is Nothing Then Exit Sub
         SelectDomain = NoDoList.SelectedItem.ToString
